@@ -420,7 +420,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub LinkLabelCalsanexSite_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelCalsanexSite.LinkClicked
+    Private Sub LinkLabelCalsanexSite_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelVanokeSite.LinkClicked
 
         System.Diagnostics.Process.Start("https://battle-community.example/")
 

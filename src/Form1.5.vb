@@ -37,8 +37,7 @@ Partial Public Class Form1
                 ' If the folder is missing, Directory.Delete throws, the Catch below swallows it,
                 ' the one-second wait is skipped, and the next launch takes the other branch.
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\aao285brow", "ver", "1.6.0")
-                tmp = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
-                tmp = tmp.Replace("Roaming", "Local\aa285browser")
+                tmp = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\aa285browser"
 
 
                 System.IO.Directory.Delete(tmp, True)
@@ -291,10 +290,10 @@ Partial Public Class Form1
         ' kept. The file is looked up in the current directory, not beside the executable.
         If System.IO.File.Exists(UsersFilePath) = True Then
             Dim contents() As String = System.IO.File.ReadAllLines(UsersFilePath)
-            For p = 0 To contents.Length - 1
-                If contents(p) <> String.Empty Then
-                    ComboBoxUserName.Items.Add(contents(p))
-                    Username_list.Add(contents(p))
+            For line As Integer = 0 To contents.Length - 1
+                If contents(line) <> String.Empty Then
+                    ComboBoxUserName.Items.Add(contents(line))
+                    Username_list.Add(contents(line))
                 End If
             Next
         End If
@@ -450,7 +449,7 @@ Partial Public Class Form1
         LinkLabelHelpSpanish.LinkColor = Color.FromArgb(72, 254, 19)
         LinkLabelAA285officialSite.LinkColor = Color.FromArgb(72, 254, 19)
         LinkLabelChevySite.LinkColor = Color.FromArgb(72, 254, 19)
-        LinkLabelCalsanexSite.LinkColor = Color.FromArgb(72, 254, 19)
+        LinkLabelVanokeSite.LinkColor = Color.FromArgb(72, 254, 19)
         LinkLabelOASSite.LinkColor = Color.FromArgb(72, 254, 19)
         LinkLabelHOGsite.LinkColor = Color.FromArgb(72, 254, 19)
         LinkLabel82ndDallas.LinkColor = Color.FromArgb(72, 254, 19)

@@ -241,7 +241,7 @@ Partial Public Class Form1
     Private Sub Form1_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         Timer2.Start()
         TimerUpdateListviewServers.Start()
-        Form2.Show()
+        WaitForm.Show()
 
     End Sub
 
@@ -249,9 +249,9 @@ Partial Public Class Form1
         ' The timer is stopped first so the tick runs once and does not fire again while the
         ' blocking fetch and queries run.
         Timer2.Stop()
-        GetServerIP_From_ChevysPlace()
+        GetServerIP_From_RentezoPlace()
         GetServerlistInfos()
-        Form2.Close()
+        WaitForm.Close()
         ' An empty list after the fetch means it failed. The message follows the chosen language,
         ' then the saved list is loaded.
         If list_IP_servers.Count = 0 Then

@@ -1,0 +1,70 @@
+Imports System.IO
+Imports System.Reflection
+Imports Microsoft.Win32
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the browser's forms inside a test: a clean registry key and AppData folder, message
+''' loop pumping, and a watcher that answers the program's message boxes and keeps their texts.
+''' </summary>
+Public Class Helpers
+
+    Public Shared ReadOnly RegistryKey As String = "Software\aao285brow"
+    Public Shared ReadOnly AppDataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "aabrw")
+
+    ''' <summary>Texts of the message boxes shown so far; each was answered with the next answer.</summary>
+    Public Shared ReadOnly Messages As New List(Of String)
+    Public Shared ReadOnly Answers As New Queue(Of DialogResult)
+    Private Shared watcher As Timer
+
+    Public Shared Sub ResetState()
+        Registry.CurrentUser.DeleteSubKeyTree(RegistryKey, False)
+        If Directory.Exists(AppDataFolder) Then Directory.Delete(AppDataFolder, True)
+        Messages.Clear()
+        Answers.Clear()
+        If watcher Is Nothing Then
+            watcher = New Timer With {.Interval = 50}
+            AddHandler watcher.Tick, AddressOf AnswerDialogs
+            watcher.Start()
+        End If
+    End Sub
+
+    Private Shared Sub AnswerDialogs(sender As Object, e As EventArgs)
+        Dim boxType As Type = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic)
+        For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If open.GetType() Is boxType AndAlso open.Visible Then
+                Messages.Add(CStr(boxType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(open)))
+                open.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Pumps the message loop until the condition holds or the time is up.</summary>
+    Public Shared Function Pump(ByVal condition As Func(Of Boolean), Optional ByVal milliseconds As Integer = 5000) As Boolean
+        Dim until As DateTime = DateTime.Now.AddMilliseconds(milliseconds)
+        Do
+            Application.DoEvents()
+            If condition() Then Return True
+            Threading.Thread.Sleep(10)
+        Loop While DateTime.Now < until
+        Return condition()
+    End Function
+
+    Public Shared Function GetValue(ByVal name As String) As Object
+        Return Registry.CurrentUser.OpenSubKey(RegistryKey)?.GetValue(name)
+    End Function
+
+    Public Shared Function CallPrivate(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
+    End Function
+
+    Public Shared Function Field(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
+    End Function
+
+    Public Shared Sub Click(ByVal target As Object, ByVal handler As String)
+        CallPrivate(target, handler, target, EventArgs.Empty)
+    End Sub
+
+End Class
