@@ -14,8 +14,8 @@ Public Class ListViewItemComparer
     End Sub
 
     Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-        Dim textX As String = CType(x, ListViewItem).SubItems(column).Text
-        Dim textY As String = CType(y, ListViewItem).SubItems(column).Text
+        Dim textX As String = CellText(CType(x, ListViewItem))
+        Dim textY As String = CellText(CType(y, ListViewItem))
         Dim numberX, numberY As Double
         Dim result As Integer
         If Double.TryParse(textX.Split("/"c)(0), numberX) AndAlso Double.TryParse(textY.Split("/"c)(0), numberY) Then
@@ -25,6 +25,14 @@ Public Class ListViewItemComparer
         End If
         If order = SortOrder.Descending Then result = -result
         Return result
+    End Function
+
+    ''' <summary>
+    ''' A row is sorted as soon as it is added, before its other cells are; a missing cell counts as
+    ''' empty text.
+    ''' </summary>
+    Private Function CellText(ByVal item As ListViewItem) As String
+        Return If(item.SubItems.Count > column, item.SubItems(column).Text, "")
     End Function
 
 End Class

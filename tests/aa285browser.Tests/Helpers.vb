@@ -51,6 +51,19 @@ Public Class Helpers
         Return condition()
     End Function
 
+    ''' <summary>Shows the form and waits until its start has fetched the list and started the UDP listener.</summary>
+    Public Shared Sub ShowForm(ByVal form As aa285browser.Form1)
+        form.Show()
+        Pump(Function() Field(form, "Newhilo") IsNot Nothing, 20000)
+    End Sub
+
+    ''' <summary>Closes the form and waits until its listener has let go of the UDP port.</summary>
+    Public Shared Sub CloseForm(ByVal form As aa285browser.Form1)
+        form.Close()
+        Dim listener As Threading.Thread = Field(form, "Newhilo")
+        Pump(Function() listener Is Nothing OrElse Not listener.IsAlive, 3000)
+    End Sub
+
     Public Shared Function GetValue(ByVal name As String) As Object
         Return Registry.CurrentUser.OpenSubKey(RegistryKey)?.GetValue(name)
     End Function
@@ -66,5 +79,17 @@ Public Class Helpers
     Public Shared Sub Click(ByVal target As Object, ByVal handler As String)
         CallPrivate(target, handler, target, EventArgs.Empty)
     End Sub
+
+End Class
+
+''' <summary>Starts the web and game-server stand-ins for one test and points the browser's web requests at them.</summary>
+Public Class StandIns
+
+    Public Shared Function Start(Optional ByVal withWeb As Boolean = True) As GameListService.StandIn
+        Dim service As New GameListService.StandIn(AppDomain.CurrentDomain.BaseDirectory, 0, withWeb)
+        ' Without the web stand-in the proxy port is closed, as when the web service is down.
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", If(withWeb, service.WebPort, 9))
+        Return service
+    End Function
 
 End Class

@@ -4,13 +4,13 @@ Public Class StartTests
     Public Sub FirstStartLoadsDefaults()
         Helpers.ResetState()
         Using form As New aa285browser.Form1()
-            form.Show()
+            Helpers.ShowForm(form)
             Assert.Equal("ENG", Helpers.GetValue("Language"))
             Assert.Equal("60688", Helpers.GetValue("UDP_Port"))
             Assert.Equal("60688", form.TextBox_UDP_Port.Text)
             Assert.Equal("ENG", form.ComboBoxChooseLanguage.Text)
             Assert.StartsWith("AA BROWSER v1.6.0", form.Text)
-            form.Close()
+            Helpers.CloseForm(form)
         End Using
     End Sub
 
@@ -18,13 +18,13 @@ Public Class StartTests
     Public Sub ShoutBoxAndEventsButtonsNavigate()
         Helpers.ResetState()
         Using form As New aa285browser.Form1()
-            form.Show()
+            Helpers.ShowForm(form)
             form.TabControl1.SelectedTab = form.TabPage3
             form.ButtonEvents.PerformClick()
             Assert.Equal("http://community-hub.example/SB_events.php", form.GeckoWebBrowser1.Text)
             form.ButtonShoutBox.PerformClick()
             Assert.Equal("https://group-shoutbox.example", form.GeckoWebBrowser1.Text)
-            form.Close()
+            Helpers.CloseForm(form)
         End Using
     End Sub
 

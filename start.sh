@@ -1,0 +1,12 @@
+#!/usr/bin/env bash
+# Starts the stand-ins in stubs/ and the browser under Mono. Closing the browser (or Ctrl+C) stops the stand-ins.
+set -euo pipefail
+root="$(cd "$(dirname "$0")" && pwd)"
+dotnet build "$root/stubs/GameListService/GameListService.vbproj" -nologo -v q
+dotnet build "$root/src/aa285browser.vbproj" -nologo -v q
+# The stand-in data names one game server by host name; it resolves through /etc/hosts.
+grep -q "practice.gameservers.example" /etc/hosts || echo "127.0.0.2 practice.gameservers.example" >> /etc/hosts
+mono "$root/stubs/GameListService/bin/Debug/net48/GameListService.exe" 8077 &
+trap 'kill $! 2>/dev/null' EXIT
+export http_proxy=http://127.0.0.1:8077 MONO_IOMAP=all
+mono "$root/src/bin/Debug/net48/aa285browser.exe"
