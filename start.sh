@@ -9,4 +9,7 @@ grep -q "practice.gameservers.example" /etc/hosts || echo "127.0.0.2 practice.ga
 mono "$root/stubs/GameListService/bin/Debug/net48/GameListService.exe" 8077 &
 trap 'kill $! 2>/dev/null' EXIT
 export http_proxy=http://127.0.0.1:8077 MONO_IOMAP=all
+# The program starts from a game folder (System\ArmyOps.exe, Maps\): a working copy of stubs/game in run/.
+[ -d "$root/run/game" ] || { mkdir -p "$root/run" && cp -a "$root/stubs/game" "$root/run/game"; }
+cd "$root/run/game"
 mono "$root/src/bin/Debug/net48/aa285browser.exe"

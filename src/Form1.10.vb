@@ -238,12 +238,12 @@ Partial Public Class Form1
                 ' For example, C:\Game\System\ArmyOps.exe becomes C:\Game\Maps. Every file there
                 ' is listed, whatever its extension.
                 For Each foundFile As String In My.Computer.FileSystem.GetFiles(ArmyOpsexePath.Replace("System\ArmyOps.exe", "Maps"))
-                    mapName = foundFile.Substring(foundFile.LastIndexOf("\") + 1)
+                    mapName = foundFile.Substring(foundFile.LastIndexOfAny({"\"c, "/"c}) + 1)
 
                     ' The comparisons are exact and case-sensitive. That is why both the
                     ' mixed-case names and the lowercase _aad names are listed.
                     If mapName <> "Weapons_Fam.aao" And mapName <> "Live_Jump.aao" And mapName <> "camp_mackall.aao" And mapName <> "BRM_Range.aao" And mapName <> "Eagle_Tower.aao" And mapName <> "EandE.aao" And mapName <> "Entry.aao" And mapName <> "Entry2.aao" And mapName <> "Autoplay.aao" And mapName <> "JavelinTraining.aao" And mapName <> "Jump_Tower.aao" And mapName <> "Leavenworth.aao" And mapName <> "M24_Range.aao" And mapName <> "M82_Range.aao" And mapName <> "Medic_Field.aao" And mapName <> "Medic_Training1.aao" And mapName <> "Medic_Training2.aao" And mapName <> "Medic_Training3.aao" And mapName <> "Recruiting_Station.aao" And mapName <> "Vehicle_Training_Driver.aao" And mapName <> "Vehicle_Training_Gunner.aao" And mapName <> "ShootHouse.aao" AndAlso mapName <> "weapons_fam_aad.aao" And mapName <> "live_jump_aad.aao" And mapName <> "camp_mackall_aad.aao" And mapName <> "brm_range_aad.aao" And mapName <> "eagle_tower_aad.aao" And mapName <> "eande_aad.aao" And mapName <> "entry_aad.aao" And mapName <> "entry2_aad.aao" And mapName <> "autoplay_aad.aao" And mapName <> "javelintraining_aad.aao" And mapName <> "jump_tower_aad.aao" And mapName <> "leavenworth_aad.aao" And mapName <> "m24_range_aad.aao" And mapName <> "m82_range_aad.aao" And mapName <> "medic_field_aad.aao" And mapName <> "medic_training1_aad.aao" And mapName <> "medic_training2_aad.aao" And mapName <> "medic_training3_aad.aao" And mapName <> "recruiting_station_aad.aao" And mapName <> "vehicle_training_driver_aad.aao" And mapName <> "vehicle_training_gunner_aad.aao" And mapName <> "shoothouse_aad.aao" Then
-                        ComboBoxMaps.Items.Add(foundFile.Substring(foundFile.LastIndexOf("\") + 1))
+                        ComboBoxMaps.Items.Add(foundFile.Substring(foundFile.LastIndexOfAny({"\"c, "/"c}) + 1))
                     End If
 
                 Next

@@ -245,12 +245,15 @@ Partial Public Class Form1
                     'if already exists in the list
                     Add_server = MessageBox.Show("Server IP is already added to favorites. Do you want to add this server anyway?" & vbCrLf & vbCrLf & Me.Selected_server_Name, "Add server to favorites", MessageBoxButtons.YesNo)
 
-                    ' This branch adds the entry with only IP, port and name as subitems.
+                    ' This branch saves only IP, port and name; the two blank subitems keep the row
+                    ' at five columns, as Load_Favorite_List and the other handlers read it.
                     If Add_server = 6 Then
                         Dim lvitm As New ListViewItem
                         lvitm = ListView_Servers_Favorites.Items.Add(Me.Selected_Server_IP)
                         lvitm.SubItems.Add(Me.Selected_ServerGame_Port)
                         lvitm.SubItems.Add(Me.Selected_server_Name)
+                        lvitm.SubItems.Add(" ")
+                        lvitm.SubItems.Add(" ")
 
                         Dim path As String
                         path = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\aabrw"

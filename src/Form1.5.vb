@@ -25,6 +25,8 @@ Partial Public Class Form1
             ' Only an exact "1.6.0" restores the saved window position and size. A missing or
             ' different value takes the reset path, and the form keeps its default placement.
             If oldversion = "1.6.0" Then
+                ' Manual keeps the restored location where the window is centred only after Load.
+                Me.StartPosition = FormStartPosition.Manual
                 Me.Location = My.Settings.MainFormLocation
                 Me.Size = My.Settings.MainFormSize
 

@@ -2434,7 +2434,7 @@ Partial Class Form1
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MinimumSize = New System.Drawing.Size(800, 670)
         Me.Name = "Form1"
-        Me.ShowInTaskbar = False
+        Me.ShowInTaskbar = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "AA BROWSER v1.5.0 - This tool will help you find servers and players to play AA " & _
             "2.8.5"

@@ -23,11 +23,28 @@ Public Class Helpers
         If Directory.Exists(AppDataFolder) Then Directory.Delete(AppDataFolder, True)
         Messages.Clear()
         Answers.Clear()
+        If GameFolder IsNot Nothing Then Directory.Delete(GameFolder, True)
+        GameFolder = Path.Combine(Path.GetTempPath(), "aa285game-" & Guid.NewGuid().ToString("N"))
+        CopyFolder(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "game"), GameFolder)
+        Environment.CurrentDirectory = GameFolder
         If watcher Is Nothing Then
             watcher = New Timer With {.Interval = 50}
             AddHandler watcher.Tick, AddressOf AnswerDialogs
             watcher.Start()
         End If
+    End Sub
+
+    ''' <summary>A fresh copy of stubs/game for each test; the program starts from it as its current directory.</summary>
+    Public Shared Property GameFolder As String
+
+    Private Shared Sub CopyFolder(ByVal source As String, ByVal target As String)
+        Directory.CreateDirectory(target)
+        For Each file In Directory.GetFiles(source)
+            IO.File.Copy(file, Path.Combine(target, Path.GetFileName(file)))
+        Next
+        For Each folder In Directory.GetDirectories(source)
+            CopyFolder(folder, Path.Combine(target, Path.GetFileName(folder)))
+        Next
     End Sub
 
     Private Shared Sub AnswerDialogs(sender As Object, e As EventArgs)
