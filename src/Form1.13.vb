@@ -402,6 +402,38 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' Stores the choice as the text "True" or "False" under DarkTheme, which Form1_Load reads, and
+    ''' repaints the window with the matching theme.
+    ''' </summary>
+    Private Sub CheckBoxTheme_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBoxTheme.CheckedChanged
+
+        If CheckBoxTheme.Checked Then
+
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\aao285brow", "DarkTheme", "True")
+            DarkTheme()
+
+        Else
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\aao285brow", "DarkTheme", "False")
+            NormalTheme()
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Stores the choice as the text "True" or "False" under AutoMapDownload, which Form1_Load reads.
+    ''' </summary>
+    Private Sub CheckBoxAutoDownloadMaps_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBoxAutoDownloadMaps.CheckedChanged
+
+        If CheckBoxAutoDownloadMaps.Checked Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\aao285brow", "AutoMapDownload", "True")
+        Else
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\aao285brow", "AutoMapDownload", "False")
+        End If
+
+    End Sub
+
     Private Sub LinkLabelChevySite_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelChevySite.LinkClicked
 
         System.Diagnostics.Process.Start("http://community-hub.example/")
