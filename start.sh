@@ -8,7 +8,8 @@ dotnet build "$root/src/aa285browser.vbproj" -nologo -v q
 grep -q "practice.gameservers.example" /etc/hosts || echo "127.0.0.2 practice.gameservers.example" >> /etc/hosts
 mono "$root/stubs/GameListService/bin/Debug/net48/GameListService.exe" 8077 &
 trap 'kill $! 2>/dev/null' EXIT
-export http_proxy=http://127.0.0.1:8077 MONO_IOMAP=all
+# The cmd.exe stand-in (stubs/cmd) comes first on PATH.
+export http_proxy=http://127.0.0.1:8077 MONO_IOMAP=all PATH="$root/stubs/cmd:$PATH"
 # The program starts from a game folder (System\ArmyOps.exe, Maps\): a working copy of stubs/game in run/.
 [ -d "$root/run/game" ] || { mkdir -p "$root/run" && cp -a "$root/stubs/game" "$root/run/game"; }
 cd "$root/run/game"

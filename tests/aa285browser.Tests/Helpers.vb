@@ -28,6 +28,8 @@ Public Class Helpers
         CopyFolder(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "game"), GameFolder)
         Environment.CurrentDirectory = GameFolder
         If watcher Is Nothing Then
+            ' The cmd.exe stand-in is found on PATH, as the start script puts it there.
+            Environment.SetEnvironmentVariable("PATH", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cmd") & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
             watcher = New Timer With {.Interval = 50}
             AddHandler watcher.Tick, AddressOf AnswerDialogs
             watcher.Start()
@@ -53,6 +55,9 @@ Public Class Helpers
             If open.GetType() Is boxType AndAlso open.Visible Then
                 Messages.Add(CStr(boxType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(open)))
                 open.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            ElseIf TypeOf open Is aa285browser.Update_msgbox AndAlso open.Visible AndAlso open.Modal Then
+                Messages.Add(CType(open, aa285browser.Update_msgbox).Label1.Text)
+                open.Close()
             End If
         Next
     End Sub
