@@ -8,17 +8,13 @@ Public Class DownloadAndUpdateTests
     End Function
 
     Private Shared Sub DownloadMap(ByVal form As aa285browser.Form1, ByVal hostname As String)
-        For Each row As ListViewItem In form.ListViewServers.Items
-            row.Selected = row.SubItems(3).Text = hostname
-            row.Focused = row.Selected
-        Next
+        Helpers.SelectServer(form, hostname)
         Helpers.CallPrivate(form, "LinkLabelMapDownload_LinkClicked", form, Nothing)
     End Sub
 
     Private Shared Function LoadedForm() As aa285browser.Form1
         Dim form As New aa285browser.Form1()
-        Helpers.ShowForm(form)
-        Assert.True(Helpers.Pump(Function() form.ListViewServers.Items.Count = 4, 10000))
+        Assert.True(Helpers.ShowWithList(form))
         form.CheckBoxAutoDownloadMaps.Checked = True
         Return form
     End Function
@@ -42,7 +38,7 @@ Public Class DownloadAndUpdateTests
     Public Sub MapDownloadBranches()
         Helpers.ResetState()
         Using service = StandIns.Start(), form = LoadedForm()
-            DownloadMap(form, "nothing selected")
+            Helpers.CallPrivate(form, "LinkLabelMapDownload_LinkClicked", form, Nothing)
             Assert.Equal("You need to select a server to download the map", Helpers.Messages.Last())
 
             ' Without a map MD5 the maps page is opened in the web browser, which Mono cannot do here.

@@ -11,20 +11,12 @@ Public Class GameTests
         Return File.ReadAllLines(Path.Combine(Helpers.GameFolder, "System", name))
     End Function
 
-    Private Shared Sub SelectServer(ByVal form As aa285browser.Form1, ByVal hostname As String)
-        Dim row = form.ListViewServers.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(3).Text = hostname)
-        row.Selected = True
-        row.Focused = True
-        Helpers.CallPrivate(form, "ListViewServers_Click", form.ListViewServers, EventArgs.Empty)
-    End Sub
-
     <Fact>
     Public Sub JoinServerEditsTheIniFilesAndStartsTheGame()
         Helpers.ResetState()
         Using service = StandIns.Start(), form As New aa285browser.Form1()
-            Helpers.ShowForm(form)
-            Assert.True(Helpers.Pump(Function() form.ListViewServers.Items.Count = 4, 10000))
-            SelectServer(form, "Bridge Crossing Night")
+            Assert.True(Helpers.ShowWithList(form))
+            Helpers.SelectServer(form, "Bridge Crossing Night")
             form.ComboBoxUserName.Text = "Bob"
             form.TextBoxGamePassword.Text = "secret"
             Helpers.Click(form, "Button2_Click")
@@ -84,9 +76,8 @@ Public Class GameTests
         Helpers.ResetState()
         Dim favorites As String = Path.Combine(Helpers.AppDataFolder, "favorites.lst")
         Using service = StandIns.Start(), form As New aa285browser.Form1()
-            Helpers.ShowForm(form)
-            Assert.True(Helpers.Pump(Function() form.ListViewServers.Items.Count = 4, 10000))
-            SelectServer(form, "Bridge Crossing Public")
+            Assert.True(Helpers.ShowWithList(form))
+            Helpers.SelectServer(form, "Bridge Crossing Public")
             Helpers.Answers.Enqueue(DialogResult.Yes)
             Helpers.CallPrivate(form, "LinkLabelAdd_to_Favorites_LinkClicked", form, Nothing)
             Assert.Equal({"127.0.0.3<-;->1716<-;->Bridge Crossing Public<-;-> <-;-> "}, File.ReadAllLines(favorites))

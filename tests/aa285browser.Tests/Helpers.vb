@@ -86,6 +86,21 @@ Public Class Helpers
         Pump(Function() listener Is Nothing OrElse Not listener.IsAlive, 3000)
     End Sub
 
+    ''' <summary>Shows the form and waits until the stand-ins' four servers are listed.</summary>
+    Public Shared Function ShowWithList(ByVal form As aa285browser.Form1) As Boolean
+        ShowForm(form)
+        Return Pump(Function() form.ListViewServers.Items.Count = 4, 10000)
+    End Function
+
+    ''' <summary>Selects the server's row alone and clicks it, as the user does.</summary>
+    Public Shared Sub SelectServer(ByVal form As aa285browser.Form1, ByVal hostname As String)
+        For Each row As ListViewItem In form.ListViewServers.Items
+            row.Selected = row.SubItems(3).Text = hostname
+            row.Focused = row.Selected
+        Next
+        CallPrivate(form, "ListViewServers_Click", form.ListViewServers, EventArgs.Empty)
+    End Sub
+
     Public Shared Function GetValue(ByVal name As String) As Object
         Return Registry.CurrentUser.OpenSubKey(RegistryKey)?.GetValue(name)
     End Function

@@ -2,11 +2,6 @@ Imports System.IO
 
 Public Class ServerListTests
 
-    Private Shared Function LoadList(ByVal form As aa285browser.Form1) As Boolean
-        Helpers.ShowForm(form)
-        Return Helpers.Pump(Function() form.ListViewServers.Items.Count = 4, 10000)
-    End Function
-
     Private Shared Function Row(ByVal form As aa285browser.Form1, ByVal hostname As String) As ListViewItem
         Return form.ListViewServers.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(3).Text = hostname)
     End Function
@@ -15,7 +10,7 @@ Public Class ServerListTests
     Public Sub StartListsEveryServerAndRefreshQueriesThemAgain()
         Helpers.ResetState()
         Using service = StandIns.Start(), form As New aa285browser.Form1()
-            Assert.True(LoadList(form))
+            Assert.True(Helpers.ShowWithList(form))
             Assert.Contains("Practice Range", form.ListViewServers.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text))
             Assert.Equal("Servers: 4", form.LabelNumservers.Text)
             Assert.Equal("Players: 4", form.LabelNumPlayers.Text)
@@ -40,7 +35,7 @@ Public Class ServerListTests
         Directory.CreateDirectory(Helpers.AppDataFolder)
         File.WriteAllLines(Path.Combine(Helpers.AppDataFolder, "srvlist.bkp"), {"127.0.0.3", "127.0.0.3", "127.0.0.4", "127.0.0.2"})
         Using service = StandIns.Start(withWeb:=False), form As New aa285browser.Form1()
-            Assert.True(LoadList(form))
+            Assert.True(Helpers.ShowWithList(form))
             Assert.Contains("The list of servers could not be obtained. The backup list will be loaded", Helpers.Messages)
             Helpers.CloseForm(form)
         End Using
@@ -50,11 +45,8 @@ Public Class ServerListTests
     Public Sub ClickingAServerShowsItsPlayersAndDetails()
         Helpers.ResetState()
         Using service = StandIns.Start(), form As New aa285browser.Form1()
-            Assert.True(LoadList(form))
-            Dim bridge = Row(form, "Bridge Crossing Public")
-            bridge.Selected = True
-            bridge.Focused = True
-            Helpers.CallPrivate(form, "ListViewServers_Click", form.ListViewServers, EventArgs.Empty)
+            Assert.True(Helpers.ShowWithList(form))
+            Helpers.SelectServer(form, "Bridge Crossing Public")
             Assert.Equal({"Alpha", "Bravo"}, form.ListViewPlayers.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
             Assert.Equal("120", form.ListViewPlayers.Items(0).SubItems(2).Text)
             Assert.Equal("Bridge Crossing Public", form.LabelServerName.Text)
@@ -65,11 +57,7 @@ Public Class ServerListTests
             Assert.Equal("http://bridge.example/", form.LinkLabelServerWebSite.Text)
             Assert.Equal("[PB] ", form.LabelStatusAux.Text)
 
-            bridge.Selected = False
-            Dim mountain = Row(form, "Mountain Pass COOP")
-            mountain.Selected = True
-            mountain.Focused = True
-            Helpers.CallPrivate(form, "ListViewServers_Click", form.ListViewServers, EventArgs.Empty)
+            Helpers.SelectServer(form, "Mountain Pass COOP")
             Assert.Empty(form.ListViewPlayers.Items)
             Assert.Equal(" [Map Identifier] [map_id_tool]", form.LabelStatusAux.Text)
             Assert.False(form.LinkLabelCommChannel_1.Visible)
@@ -82,7 +70,7 @@ Public Class ServerListTests
     Public Sub ColumnHeaderClickSortsAndTogglesTheMarker()
         Helpers.ResetState()
         Using service = StandIns.Start(), form As New aa285browser.Form1()
-            Assert.True(LoadList(form))
+            Assert.True(Helpers.ShowWithList(form))
             Dim names = Function() form.ListViewServers.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text).ToList()
             Helpers.CallPrivate(form, "ListViewServers_ColumnClick", form.ListViewServers, New ColumnClickEventArgs(3))
             Assert.Equal("> Server Name", form.ColumnHeader2.Text)
