@@ -24,6 +24,13 @@ Public Class ServerListTests
             form.ButtonRefresh.PerformClick()
             Assert.False(form.ButtonRefresh.Enabled)
             Assert.True(Helpers.Pump(Function() form.ListViewServers.Items.Count = 4 AndAlso form.ButtonRefresh.Text.EndsWith(" s)"), 10000))
+
+            ' The LAN scan probes the broadcast address, which the loopback stand-ins do not answer.
+            form.RadioButtonLAN.Checked = True
+            Assert.Equal(0, form.ListViewServers.Items.Count)
+            Assert.Equal("Servers: 0", form.LabelNumservers.Text)
+            form.RadioButtonInternet.Checked = True
+            Assert.True(Helpers.Pump(Function() form.ListViewServers.Items.Count = 4, 10000))
             Assert.Empty(Helpers.Messages)
             Helpers.CloseForm(form)
         End Using
