@@ -60,8 +60,6 @@ Public Class GameTests
             form.ComboBoxUserName.Text = ""
             Helpers.Click(form, "Button2_Click")
             Assert.Contains("Username is empty", Helpers.Messages)
-            form.TextBoxPathArmyOpsExe.Text = ""
-            form.TextBox_UDP_Port.Text = "60688"
             form.GetType().GetField("ArmyOpsexePath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, "")
             Helpers.Click(form, "Button2_Click")
             Assert.StartsWith("To continue you must configure the path to the ArmyOps.exe file", Helpers.Messages.Last())
