@@ -298,7 +298,7 @@ Partial Public Class Form1
         Dim ExePath As String = OpenFileDialogExePath.FileName 'Asigna ruta seleccionada
         ' An empty FileName leaves the text box unchanged.
         If ExePath <> "" Then
-            TextBoxPathArmyOpsExe.Text = ExePath
+            TextBoxPathArmyOpsExe.Text = Path.GetDirectoryName(ExePath) & "\" & Path.GetFileName(ExePath)
         End If
     End Sub
 

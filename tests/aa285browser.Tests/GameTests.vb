@@ -159,11 +159,16 @@ Public Class GameTests
             Helpers.CallPrivate(form, "TextBox_UDP_Port_Validating", form, New CancelEventArgs())
             Assert.Equal("60688", form.TextBox_UDP_Port.Text)
             form.TextBox_UDP_Port.Text = "60700"
+            ' The path picked with the dialog, in a game folder that holds another map.
+            Directory.CreateDirectory(Path.Combine(Helpers.GameFolder, "Other", "Maps"))
+            File.Create(Path.Combine(Helpers.GameFolder, "Other", "Maps", "Hospital.aao")).Dispose()
+            form.OpenFileDialogExePath.FileName = Path.Combine(Helpers.GameFolder, "Other", "System", "ArmyOps.exe")
+            Helpers.Click(form, "Button3_Click_1")
             form.ComboBoxMaps.Items.Clear()
             Helpers.Click(form, "Button2_Click_1")
             Assert.Equal("Settings Saved", Helpers.Messages.Last())
             Assert.Equal("60700", Helpers.GetValue("UDP_Port"))
-            Assert.Equal(3, form.ComboBoxMaps.Items.Count)
+            Assert.Equal({"Hospital.aao"}, form.ComboBoxMaps.Items.Cast(Of String))
 
             form.CheckBoxAllowAdjustResolution.Checked = False
             Assert.Equal("False", Helpers.GetValue("AllowAdjustRes"))

@@ -58,6 +58,9 @@ Public Class Helpers
             ElseIf TypeOf open Is aa285browser.Update_msgbox AndAlso open.Visible AndAlso open.Modal Then
                 Messages.Add(CType(open, aa285browser.Update_msgbox).Label1.Text)
                 open.Close()
+            ElseIf open.GetType().Name = "DialogForm" AndAlso open.Visible Then
+                ' A file dialog is cancelled; the test has set its FileName beforehand.
+                open.DialogResult = DialogResult.Cancel
             End If
         Next
     End Sub
