@@ -2,7 +2,8 @@
 ' service (gamelist-host.example), the maps web site (maps-community.example) and the game servers
 ' (a game's server: only the query reply the browser reads). The web pages are served on a loopback
 ' port that the browser reaches through http_proxy; each game server answers on its own loopback
-' address and query port. The data comes from servers.txt, maps.txt and settings.txt beside it.
+' address and query port, and a LAN server (address 0.0.0.0) on every address, where the LAN scan's
+' broadcast reaches it. The data comes from servers.txt, maps.txt and settings.txt beside it.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -65,22 +66,26 @@ Public Class StandIn
         Try
             Do
                 Using client As TcpClient = web.AcceptTcpClient()
-                    Dim stream As NetworkStream = client.GetStream()
-                    Dim reader As New StreamReader(stream, Encoding.ASCII)
-                    Dim target As String = reader.ReadLine().Split(" "c)(1)
-                    Dim host As String = ""
-                    Dim header As String = reader.ReadLine()
-                    Do While header <> ""
-                        If header.StartsWith("Host:", StringComparison.OrdinalIgnoreCase) Then host = header.Substring(5).Trim()
-                        header = reader.ReadLine()
-                    Loop
-                    Dim url As New Uri(If(target.StartsWith("/"), "http://" & host & target, target))
-                    Dim body As String = Page(url)
-                    Dim content() As Byte = Encoding.UTF8.GetBytes(If(body, "not found"))
-                    Dim head() As Byte = Encoding.ASCII.GetBytes(If(body Is Nothing, "HTTP/1.1 404 Not Found", "HTTP/1.1 200 OK") & vbCrLf &
-                        "Content-Type: text/html; charset=utf-8" & vbCrLf & "Content-Length: " & content.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
-                    stream.Write(head, 0, head.Length)
-                    stream.Write(content, 0, content.Length)
+                    Try
+                        Dim stream As NetworkStream = client.GetStream()
+                        Dim reader As New StreamReader(stream, Encoding.ASCII)
+                        Dim target As String = reader.ReadLine().Split(" "c)(1)
+                        Dim host As String = ""
+                        Dim header As String = reader.ReadLine()
+                        Do While header <> ""
+                            If header.StartsWith("Host:", StringComparison.OrdinalIgnoreCase) Then host = header.Substring(5).Trim()
+                            header = reader.ReadLine()
+                        Loop
+                        Dim url As New Uri(If(target.StartsWith("/"), "http://" & host & target, target))
+                        Dim body As String = Page(url)
+                        Dim content() As Byte = Encoding.UTF8.GetBytes(If(body, "not found"))
+                        Dim head() As Byte = Encoding.ASCII.GetBytes(If(body Is Nothing, "HTTP/1.1 404 Not Found", "HTTP/1.1 200 OK") & vbCrLf &
+                            "Content-Type: text/html; charset=utf-8" & vbCrLf & "Content-Length: " & content.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                        stream.Write(head, 0, head.Length)
+                        stream.Write(content, 0, content.Length)
+                    Catch ex As Exception
+                        ' A failed request (a client that drops early, an empty request line) ends its connection alone.
+                    End Try
                 End Using
             Loop
         Catch ex As Exception
@@ -90,14 +95,16 @@ Public Class StandIn
 
     ''' <summary>The page for an address, or Nothing where the stand-in serves none.</summary>
     Public Function Page(ByVal url As Uri) As String
+        ' A LAN-only server (address 0.0.0.0) answers the LAN scan alone: the web pages leave it out.
+        Dim internet = Servers.Where(Function(s) s(1) <> IPAddress.Any.ToString())
         Select Case url.Host & url.AbsolutePath
             Case "gamelist-host.example/server_list_for_browser.php"
                 Return "aabrowiniconfig:browserversion:" & Settings("browserversion") &
                     "+force_outdated_browser_closure:" & Settings("force_outdated_browser_closure") &
                     "+notify_new_version:" & Settings("notify_new_version") & "[end-conf]" & vbLf &
-                    String.Concat(Servers.Select(Function(s) "<br />" & s(1) & vbLf))
+                    String.Concat(internet.Select(Function(s) "<br />" & s(1) & vbLf))
             Case "gamelist-host.example/servers_extra_info_for_browser.php"
-                Return String.Join("<br />", Servers.Select(Function(s) s(0) & ",," & s(12) & ",," & s(13) & ",," & s(14)))
+                Return String.Join("<br />", internet.Select(Function(s) s(0) & ",," & s(12) & ",," & s(13) & ",," & s(14)))
             Case "maps-community.example/maps_downloads_page_browser.php"
                 Dim query As New Dictionary(Of String, String)
                 For Each part In url.Query.TrimStart("?"c).Split("&"c).Where(Function(p) p.Contains("="))

@@ -25,10 +25,11 @@ Public Class ServerListTests
             Assert.False(form.ButtonRefresh.Enabled)
             Assert.True(Helpers.Pump(Function() form.ListViewServers.Items.Count = 4 AndAlso form.ButtonRefresh.Text.EndsWith(" s)"), 10000))
 
-            ' The LAN scan probes the broadcast address, which the loopback stand-ins do not answer.
+            ' The LAN scan's broadcast reaches the stand-ins' LAN server alone.
             form.RadioButtonLAN.Checked = True
-            Assert.Equal(0, form.ListViewServers.Items.Count)
-            Assert.Equal("Servers: 0", form.LabelNumservers.Text)
+            Assert.True(Helpers.Pump(Function() form.ListViewServers.Items.Count = 1, 10000))
+            Assert.Equal("LAN Practice", form.ListViewServers.Items(0).SubItems(3).Text)
+            Assert.Equal("Players: 2", form.LabelNumPlayers.Text)
             form.RadioButtonInternet.Checked = True
             Assert.True(Helpers.Pump(Function() form.ListViewServers.Items.Count = 4, 10000))
             Assert.Empty(Helpers.Messages)
