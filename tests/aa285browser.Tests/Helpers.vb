@@ -6,7 +6,7 @@ Imports Microsoft.Win32
 
 ''' <summary>
 ''' Runs the browser's forms inside a test: a clean registry key and AppData folder, message
-''' loop pumping, and a watcher that answers the program's message boxes and keeps their texts.
+''' loop pumping, and a watcher that answers the program's message boxes, keeping their texts, and cancels its file dialogs.
 ''' </summary>
 Public Class Helpers
 
