@@ -323,6 +323,7 @@ Partial Public Class Form1
             ' UDP_Port.
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\aao285brow", "UDP_Port", TextBox_UDP_Port.Text)
             ArmyOpsexePath = TextBoxPathArmyOpsExe.Text
+            ComboBoxMaps.Items.Clear()
             Call loadComboboxMaps()
             ' Set after the map list is reloaded, so the default map shows in the new list.
             ComboBoxMaps.Text = "Interdiction.aao"

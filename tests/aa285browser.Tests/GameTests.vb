@@ -164,7 +164,6 @@ Public Class GameTests
             File.Create(Path.Combine(Helpers.GameFolder, "Other", "Maps", "Hospital.aao")).Dispose()
             form.OpenFileDialogExePath.FileName = Path.Combine(Helpers.GameFolder, "Other", "System", "ArmyOps.exe")
             Helpers.Click(form, "Button3_Click_1")
-            form.ComboBoxMaps.Items.Clear()
             Helpers.Click(form, "Button2_Click_1")
             Assert.Equal("Settings Saved", Helpers.Messages.Last())
             Assert.Equal("60700", Helpers.GetValue("UDP_Port"))
