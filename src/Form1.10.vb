@@ -31,10 +31,16 @@ Partial Public Class Form1
             Exit Sub
         End If
 
+        ' With no map listed (an empty or missing Maps folder) nothing is written.
+        If ComboBoxMaps.SelectedItem Is Nothing Then
+            MsgBox(Label11.Text.TrimEnd(":"c), MsgBoxStyle.Critical, "lack of configuration")
+            Exit Sub
+        End If
+
         TextBoxLogGameServer.Text = ""
 
-        ' For example, C:\Game\System\ArmyOps.exe becomes C:\Game\System\server.ini.
-        Dim IniFile As New InifileOps(ArmyOpsexePath.Replace("ArmyOps.exe", "server.ini"))
+        ' For example, C:\Game\System\ArmyOps.exe (in any letter case) becomes C:\Game\System\server.ini.
+        Dim IniFile As New InifileOps(Replace(ArmyOpsexePath, "ArmyOps.exe", "server.ini", Compare:=CompareMethod.Text))
 
 
         ' These defaults are written on every launch, so a blank field resets the value left in
@@ -145,7 +151,7 @@ Partial Public Class Form1
     Private Sub CreateServerBatFile(ByVal map As String, ByVal type As String)
 
         Try
-            My.Computer.FileSystem.DeleteFile(ArmyOpsexePath.Replace("ArmyOps.exe", "RunServerM.bat"))
+            My.Computer.FileSystem.DeleteFile(Replace(ArmyOpsexePath, "ArmyOps.exe", "RunServerM.bat", Compare:=CompareMethod.Text))
         Catch ex As Exception
 
         End Try
@@ -155,7 +161,7 @@ Partial Public Class Form1
 
             Dim bshfile As StreamWriter
             ' With ASCII encoding, any non-ASCII character in the map name is written as '?'.
-            bshfile = My.Computer.FileSystem.OpenTextFileWriter(ArmyOpsexePath.Replace("ArmyOps.exe", "RunServerM.bat"), True, System.Text.Encoding.ASCII)
+            bshfile = My.Computer.FileSystem.OpenTextFileWriter(Replace(ArmyOpsexePath, "ArmyOps.exe", "RunServerM.bat", Compare:=CompareMethod.Text), True, System.Text.Encoding.ASCII)
             bshfile.WriteLine("@echo off")
             ' With map "Foo.aao" and type "LAN", this writes "Server.exe LAN Foo.aao
             ' log=server.log ini=server.ini". The relative names resolve against the working
@@ -172,10 +178,10 @@ Partial Public Class Form1
 
     Private Sub RunAAOserver()
 
-        p.StartInfo.FileName = ArmyOpsexePath.Replace("ArmyOps.exe", "RunServerM.bat")
+        p.StartInfo.FileName = Replace(ArmyOpsexePath, "ArmyOps.exe", "RunServerM.bat", Compare:=CompareMethod.Text)
         ' For example, C:\Game\System\ArmyOps.exe becomes C:\Game\System. That is the folder
         ' holding server.ini and RunServerM.bat.
-        p.StartInfo.WorkingDirectory = ArmyOpsexePath.Replace("\ArmyOps.exe", "")
+        p.StartInfo.WorkingDirectory = Replace(ArmyOpsexePath, "\ArmyOps.exe", "", Compare:=CompareMethod.Text)
         ' Redirecting standard output requires UseShellExecute to be False. The console is hidden,
         ' and its output goes to the log box instead.
         p.StartInfo.UseShellExecute = False
@@ -193,8 +199,8 @@ Partial Public Class Form1
         ' through p. Only the kill-by-name loop reaches a server started this way.
         Dim p As New Process
 
-        p.StartInfo.FileName = ArmyOpsexePath.Replace("ArmyOps.exe", "RunServerM.bat")
-        p.StartInfo.WorkingDirectory = ArmyOpsexePath.Replace("\ArmyOps.exe", "")
+        p.StartInfo.FileName = Replace(ArmyOpsexePath, "ArmyOps.exe", "RunServerM.bat", Compare:=CompareMethod.Text)
+        p.StartInfo.WorkingDirectory = Replace(ArmyOpsexePath, "\ArmyOps.exe", "", Compare:=CompareMethod.Text)
         p.StartInfo.UseShellExecute = True
         p.StartInfo.CreateNoWindow = False
         p.Start()
@@ -237,7 +243,7 @@ Partial Public Class Form1
 
                 ' For example, C:\Game\System\ArmyOps.exe becomes C:\Game\Maps. Every file there
                 ' is listed, whatever its extension.
-                For Each foundFile As String In My.Computer.FileSystem.GetFiles(ArmyOpsexePath.Replace("System\ArmyOps.exe", "Maps"))
+                For Each foundFile As String In My.Computer.FileSystem.GetFiles(Replace(ArmyOpsexePath, "System\ArmyOps.exe", "Maps", Compare:=CompareMethod.Text))
                     mapName = foundFile.Substring(foundFile.LastIndexOfAny({"\"c, "/"c}) + 1)
 
                     ' The comparisons are exact and case-sensitive. That is why both the
@@ -301,6 +307,7 @@ Partial Public Class Form1
 
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ArmyOps.exe running")
 
         End Try
 

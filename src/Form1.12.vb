@@ -185,9 +185,8 @@ Partial Public Class Form1
             ' unchanged.
             If Add_server = 6 Then
 
-                ' FindItemWithText matches by prefix. An IP that is the start of another saved
-                ' entry's text therefore counts as already present.
-                Dim Search_item_in_list As ListViewItem = ListView_Servers_Favorites.FindItemWithText(Me.Selected_Server_IP)
+                ' Only a saved entry with the same IP counts as already present.
+                Dim Search_item_in_list As ListViewItem = ListView_Servers_Favorites.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = Me.Selected_Server_IP)
                 'does not exist
                 If Search_item_in_list Is Nothing Then
                     Dim lvitm As New ListViewItem
@@ -245,8 +244,8 @@ Partial Public Class Form1
                     'if already exists in the list
                     Add_server = MessageBox.Show("Server IP is already added to favorites. Do you want to add this server anyway?" & vbCrLf & vbCrLf & Me.Selected_server_Name, "Add server to favorites", MessageBoxButtons.YesNo)
 
-                    ' This branch saves only IP, port and name; the two blank subitems keep the row
-                    ' at five columns, as Load_Favorite_List and the other handlers read it.
+                    ' The two blank subitems keep the row at five columns, as Load_Favorite_List, the
+                    ' other handlers and the save loop read it.
                     If Add_server = 6 Then
                         Dim lvitm As New ListViewItem
                         lvitm = ListView_Servers_Favorites.Items.Add(Me.Selected_Server_IP)
@@ -276,9 +275,10 @@ Partial Public Class Form1
                         'SAVE LIST
 
                         For mx = 0 To ListView_Servers_Favorites.Items.Count - 1
-                            ' Lines written here hold three fields: IP, port and name.
+                            ' Lines written here hold all five fields, so saved passwords are kept.
                             outFile.WriteLine(ListView_Servers_Favorites.Items(mx).Text & "<-;->" & ListView_Servers_Favorites.Items(mx).SubItems(1).Text & "<-;->" & _
-                             ListView_Servers_Favorites.Items(mx).SubItems(2).Text)
+                             ListView_Servers_Favorites.Items(mx).SubItems(2).Text & "<-;->" & ListView_Servers_Favorites.Items(mx).SubItems(3).Text & "<-;->" & _
+                             ListView_Servers_Favorites.Items(mx).SubItems(4).Text)
 
                         Next
 
@@ -409,9 +409,11 @@ Partial Public Class Form1
                     'SAVE LIST
 
                     For mx = 0 To ListView_Servers_Favorites.Items.Count - 1
-                        ' Lines written after a removal hold only IP, port and name.
+                        ' Lines written after a removal hold all five fields, so the passwords saved
+                        ' for the other servers are kept.
                         outFile.WriteLine(ListView_Servers_Favorites.Items(mx).Text & "<-;->" & ListView_Servers_Favorites.Items(mx).SubItems(1).Text & "<-;->" & _
-                         ListView_Servers_Favorites.Items(mx).SubItems(2).Text)
+                         ListView_Servers_Favorites.Items(mx).SubItems(2).Text & "<-;->" & ListView_Servers_Favorites.Items(mx).SubItems(3).Text & "<-;->" & _
+                         ListView_Servers_Favorites.Items(mx).SubItems(4).Text)
 
                     Next
 

@@ -141,6 +141,8 @@ Partial Public Class Form1
 
 
                 'can set resolution here if set
+                ' A game folder that is gone, or a game that cannot be started, is reported.
+                Try
                 If CheckBoxAllowAdjustResolution.Checked Then
                     ' The ini file is written only at launch, and only while resolution
                     ' adjustment is enabled. Saving the settings alone never touches it.
@@ -227,6 +229,9 @@ Partial Public Class Form1
                     End If
 
                 End If
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "ArmyOps.exe running")
+                End Try
 
             End If
 
@@ -344,9 +349,9 @@ Partial Public Class Form1
     ''' their old values, and if neither button is checked nothing is written.
     ''' </summary>
     Private Sub setIniScreenResolutions()
-        ' The ini path is made by replacing every case-sensitive "ArmyOps.exe" in the path.
+        ' The ini path is made by replacing every "ArmyOps.exe" in the path, in any letter case.
         ' For example, C:\Game\System\ArmyOps.exe becomes C:\Game\System\ArmyOps.ini.
-        Dim inyec As New InifileOps(ArmyOpsexePath.Replace("ArmyOps.exe", "ArmyOps.ini"))
+        Dim inyec As New InifileOps(Replace(ArmyOpsexePath, "ArmyOps.exe", "ArmyOps.ini", Compare:=CompareMethod.Text))
 
         If RadioButtonScreenWindowed.Checked Then
 
@@ -552,6 +557,7 @@ Partial Public Class Form1
                     UpdateBrow.Language = ComboBoxChooseLanguage.Text
 
                     UpdateBrow.ShowDialog()
+                    UpdateBrow.Dispose()
 
                 End If
 

@@ -216,12 +216,19 @@ Partial Public Class Form1
         Dim myWebRequest1 As WebRequest = WebRequest.Create(data)
         ' The timeout is in milliseconds, so 10 seconds.
         myWebRequest1.Timeout = 10000
-        Dim webResponse1 As WebResponse = myWebRequest1.GetResponse()
+        ' A page that times out, answers with an error or cannot be reached is reported, and
+        ' nothing is downloaded.
+        Try
+            Dim webResponse1 As WebResponse = myWebRequest1.GetResponse()
 
-        Using sr As New StreamReader(webResponse1.GetResponseStream())
-            OutputResponse = sr.ReadToEnd
-            sr.Close()
-        End Using
+            Using sr As New StreamReader(webResponse1.GetResponseStream())
+                OutputResponse = sr.ReadToEnd
+                sr.Close()
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Exit Sub
+        End Try
 
         ' Entities are decoded before the pattern search and the replacements below. An encoded
         ' &#39; in the href, or an encoded <br />, is therefore matched as literal text.
@@ -308,9 +315,9 @@ Partial Public Class Form1
         map_link = OutputResponse.Substring(startFrom, endUntil - startFrom)
 
         ' The Maps folder is derived by text, for example "C:\Games\AA\System\ArmyOps.exe" becomes
-        ' "C:\Games\AA\Maps\". Replace is case-sensitive, so a path without that exact text is
+        ' "C:\Games\AA\Maps\". Letter case does not matter, but a path without that text is
         ' used unchanged.
-        Dim map_save_location As String = ArmyOpsexePath.Replace("System\ArmyOps.exe", "Maps\")
+        Dim map_save_location As String = Replace(ArmyOpsexePath, "System\ArmyOps.exe", "Maps\", Compare:=CompareMethod.Text)
         Dim link_to_download As String = "http://maps-community.example/" & map_link
 
         ' Keep values from the server list and the web page from acting as cmd.exe commands

@@ -203,6 +203,7 @@ Partial Public Class Form1
             userform.Dispose()
             Timer4.Start()
         End If
+        userform.Dispose()
     End Sub
 
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
@@ -391,7 +392,6 @@ Partial Public Class Form1
 
     Private Sub LinkLabelUpdateStats_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelUpdateStats.LinkClicked
         Dim resultado As String
-        LinkLabelUpdateStats.Enabled = False
         If ComboBoxUserName.Text <> LabelPlayerName.Text Then Exit Sub
         If ComboBoxUserName.Enabled = True Then Exit Sub
         If glo_usu_contrasena = "" Then Exit Sub
@@ -400,6 +400,8 @@ Partial Public Class Form1
         If rejesnombre = "" Or rejescode = "" Then
             Exit Sub
         End If
+        ' Disabled only past the early exits, as Timer5 alone enables it again.
+        LinkLabelUpdateStats.Enabled = False
         Dim myusers As s3sed = New s3sed("Usuario_LLaVe_aa582")
         Dim myuserData As String = myusers.DecryptData(rejescode)
         Dim url As s3sed = New s3sed("lru_val_582")

@@ -596,6 +596,7 @@ Partial Public Class Form1
         Dim ping_i As System.Net.NetworkInformation.PingReply
 
         ping_i = ping.Send(hostNameOrAddress)
+        ping.Dispose()
 
         Return ping_i.RoundtripTime
 

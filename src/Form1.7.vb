@@ -43,7 +43,7 @@ Partial Public Class Form1
                 ' The colour blocks below index SubItems 0 to 10, so each of the eleven columns
                 ' must get exactly one subitem. The columns are IP, mode, cheats, host, map,
                 ' players, ping, map file, md5, anti-cheat and tool.
-                If Srvr_inf.punkbuster = "0" Then Record.SubItems.Add("No") Else If Srvr_inf.punkbuster = "1" Then Record.SubItems.Add("Yes")
+                If Srvr_inf.punkbuster = "0" Then Record.SubItems.Add("No") Else If Srvr_inf.punkbuster = "1" Then Record.SubItems.Add("Yes") Else Record.SubItems.Add(Srvr_inf.punkbuster)
                 If Srvr_inf.Tool <> "" Then Record.SubItems.Add(Srvr_inf.Tool) Else Record.SubItems.Add("")
 
                 ' With the light theme, the whole row background is coloured by ping: 0 to 150
@@ -237,7 +237,7 @@ Partial Public Class Form1
 
                 If s.map_file_name <> "" Then Record.SubItems.Add(s.map_file_name) Else Record.SubItems.Add("")
                 If s.map_md5 <> "" Then Record.SubItems.Add(s.map_md5) Else Record.SubItems.Add("")
-                If s.punkbuster = "0" Then Record.SubItems.Add("No") Else If s.punkbuster = "1" Then Record.SubItems.Add("Yes")
+                If s.punkbuster = "0" Then Record.SubItems.Add("No") Else If s.punkbuster = "1" Then Record.SubItems.Add("Yes") Else Record.SubItems.Add(s.punkbuster)
                 If s.Tool <> "" Then Record.SubItems.Add(s.Tool) Else Record.SubItems.Add("")
                 If s.PingC <= 150 Then
                     Record.SubItems(0).BackColor = Color.FromArgb(72, 254, 19)

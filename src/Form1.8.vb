@@ -81,7 +81,7 @@ Partial Public Class Form1
 
         ' Image index 0 enables the password box. For the two named servers, the status notes are
         ' replaced entirely by a red password message.
-        If Me.ListViewServers.SelectedItems.Item(0).ImageIndex = 0 Then
+        If Me.ListViewServers.SelectedItems.Count > 0 AndAlso Me.ListViewServers.SelectedItems.Item(0).ImageIndex = 0 Then
             Me.TextBoxGamePassword.Enabled = True
             If Me.ListViewServers.Items(Me.ListViewServers.FocusedItem.Index).SubItems(3).Text = "[GFT] LAN/Coop Server" Then
                 Me.LabelStatusAux.ForeColor = Color.Red
@@ -92,13 +92,15 @@ Partial Public Class Form1
                 Me.LabelStatusAux.Text = "Game Password = private"
             End If
         Else
-            ' Every other row clears any password typed for a previous server. The box is enabled
-            ' in both branches.
+            ' Every other row, or a click that leaves no row selected, clears any password typed for
+            ' a previous server. The box is enabled in both branches.
             Me.TextBoxGamePassword.Text = ""
             Me.TextBoxGamePassword.Enabled = True
 
         End If
 
+        ' Declared outside the Try, so the Catch can let go of the fixed local port.
+        Dim client_s_info As UdpClient = Nothing
         Try
             If Me.ListViewServers.SelectedItems.Count > 0 Then
 
@@ -121,7 +123,7 @@ Partial Public Class Form1
                 ' The local port is fixed at 60698. If another socket already holds it, the
                 ' constructor throws, and the catch below ends the query with the player list left
                 ' empty.
-                Dim client_s_info As New UdpClient(60698)
+                client_s_info = New UdpClient(60698)
                 Dim sendPlayerInfo As New IPEndPoint(System.Net.IPAddress.Parse(ipaddress), port)
                 Dim receivedBytes As Byte()
                 Dim playersNumber As Integer
@@ -140,9 +142,9 @@ Partial Public Class Form1
                 ' is clicked, Send throws and nothing else in this block runs.
                 client_s_info.Send(sendbytes, sendbytes.Length, sendPlayerInfo)
 
-                ' Timing starts after Send returns, so Ping_ covers only the wait for the first
-                ' reply datagram, in milliseconds.
-                stopWatch_.Start()
+                ' Timing starts from 0 after Send returns, so Ping_ covers only the wait for the
+                ' first reply datagram, in milliseconds, even after a query that failed.
+                stopWatch_.Restart()
                 ' Receive overwrites endPointRecive with the address and port that actually
                 ' answered.
                 receivedBytes = client_s_info.Receive(endPointRecive)
@@ -292,8 +294,9 @@ Partial Public Class Form1
         Catch ex As Exception
 
             ' Any failure in the query is swallowed here. The only visible effect is an empty or
-            ' unchanged player list.
+            ' unchanged player list. The socket is closed so the next query can bind the port.
             Me.Cursor = Cursors.Default
+            If client_s_info IsNot Nothing Then client_s_info.Close()
 
         End Try
 
@@ -302,7 +305,8 @@ Partial Public Class Form1
 
     End Sub
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs)
-        OpenFileDialogExePath.ShowDialog()
+        ' A cancelled dialog leaves the path box and the stored path as they are.
+        If OpenFileDialogExePath.ShowDialog() <> DialogResult.OK Then Exit Sub
         TextBoxPathArmyOpsExe.Text = OpenFileDialogExePath.FileName
         ' The chosen path is stored per user as ExePath under
         ' HKEY_CURRENT_USER\Software\aao285brow. The same key name is used in both calls.

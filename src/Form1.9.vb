@@ -118,14 +118,16 @@ Partial Public Class Form1
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\aao285brow", "LastUsername", ComboBoxUserName.Text)
                 
                 ' Resolution settings are written before User.ini is edited and before the game
-                ' starts, so the game reads them on launch.
+                ' starts, so the game reads them on launch. A game folder that is gone, or a game
+                ' that cannot be started, is reported, and the join goes on to the end.
+                Try
                 If CheckBoxAllowAdjustResolution.Checked = True Then
                 Call setIniScreenResolutions()
                 End If
 
                 '-- Actualizando fichero de configuracion
-                Dim ReplaceEdit As New InifileOps(ArmyOpsexePath.Replace("ArmyOps.exe", "User.ini"))
-                ' The settings file is found by swapping the exact, case-sensitive file name. For
+                Dim ReplaceEdit As New InifileOps(Replace(ArmyOpsexePath, "ArmyOps.exe", "User.ini", Compare:=CompareMethod.Text))
+                ' The settings file is found by swapping the file name, in any letter case. For
                 ' example, C:\Game\System\ArmyOps.exe becomes C:\Game\System\User.ini.
                 ReplaceEdit.WriteValue("AGP.HumanController", "sSavedUserName", ComboBoxUserName.Text)
                 ReplaceEdit.WriteValue("AGP.HumanController", "sSavedUserPassword", "SAVED_USER_PASSWORD_PLACEHOLDER")
@@ -185,6 +187,9 @@ Partial Public Class Form1
                             End If
 
                 End If
+                Catch ex As Exception
+                MsgBox(ex.Message, vbCritical, "ArmyOps.exe running")
+                End Try
 
             End If
         Else
@@ -294,7 +299,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button3.Click
-        OpenFileDialogExePath.ShowDialog() 'Dialogo archivo ejecutable juego
+        ' A cancelled dialog leaves the text box unchanged.
+        If OpenFileDialogExePath.ShowDialog() <> DialogResult.OK Then Exit Sub 'Dialogo archivo ejecutable juego
         Dim ExePath As String = OpenFileDialogExePath.FileName 'Asigna ruta seleccionada
         ' An empty FileName leaves the text box unchanged.
         If ExePath <> "" Then
@@ -367,10 +373,9 @@ Partial Public Class Form1
         '-- limita el usuario para no contener espacios
         If ComboBoxUserName.Text.Contains(" ") Then
             MsgBox("blank spaces are not allowed!!!", vbExclamation)
-            ' Only the last character is dropped. Setting Text raises TextChanged again until no
-            ' space remains. For example, pasted "Bo b" becomes "Bo " and then "Bo", with a
-            ' message box each round.
-            ComboBoxUserName.Text = Mid(ComboBoxUserName.Text, 1, Len(ComboBoxUserName.Text) - 1)
+            ' Every space is dropped and the rest of the name is kept. For example, pasted "Bo b"
+            ' becomes "Bob", with one message box.
+            ComboBoxUserName.Text = ComboBoxUserName.Text.Replace(" ", "")
             ComboBoxUserName.Focus()
         End If
         

@@ -1,6 +1,15 @@
 Public Class NewUser
 
     Private Sub ButtonCreateUser_Click(sender As Object, e As EventArgs) Handles ButtonCreateUser.Click
+        ' A mistyped confirmation or a player that already has a file writes nothing.
+        If TextBoxPassword.Text <> TextBoxConfirmPassword.Text Then
+            MsgBox("passwords do not match")
+            Exit Sub
+        End If
+        If IO.File.Exists(TextBoxPlayerName.Text + ".uao") Then
+            MsgBox("user already exists")
+            Exit Sub
+        End If
         Dim I_D As Date = Date.Now
         Dim cultureInfo = New System.Globalization.CultureInfo("en-US")
         Dim timeStampText As String = I_D.ToString(cultureInfo)

@@ -75,7 +75,7 @@ Public Class RSA
             data(i) = CInt(dataArray(i))
         Next
 
-        length = NumBits(N) / 8
+        length = NumBits(N) \ 8
         For i = 0 To (data.Length - 1)
 
             temp = PowerMod(data(i), D, N)
@@ -105,7 +105,7 @@ Public Class RSA
 
         retval = ""
 
-        length = NumBits(N) / 8
+        length = NumBits(N) \ 8
         For i = 0 To (data.Length - 1) Step length
 
             temp = 0
@@ -141,7 +141,7 @@ Public Class RSA
 
         retval = ""
 
-        length = NumBits(N) / 8
+        length = NumBits(N) \ 8
         For i = 0 To (data.Length - 1) Step length
 
             temp = 0

@@ -54,6 +54,13 @@ Public Class DownloadAndUpdateTests
             DownloadMap(form, "Mountain Pass COOP")
             Assert.StartsWith("Map not found for download", Helpers.Messages.Last())
 
+            ' A maps page that cannot be reached is reported, and nothing is downloaded.
+            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", 9)
+            Helpers.Messages.Clear()
+            Helpers.Answers.Enqueue(DialogResult.Yes)
+            DownloadMap(form, "Mountain Pass COOP")
+            Assert.Equal(2, Helpers.Messages.Count)
+
             File.Delete(Path.Combine(Helpers.GameFolder, "aao_wget.exe"))
             Helpers.Answers.Enqueue(DialogResult.Yes)
             DownloadMap(form, "Mountain Pass COOP")

@@ -52,7 +52,7 @@ Public Class GameTests
             Helpers.ShowForm(form)
             Helpers.Messages.Clear()
             form.ComboBoxUserName.Text = "Bo b"
-            Assert.Equal("Bo", form.ComboBoxUserName.Text)
+            Assert.Equal("Bob", form.ComboBoxUserName.Text)
             Assert.Contains("blank spaces are not allowed!!!", Helpers.Messages)
             Helpers.Click(form, "Button2_Click")
             Assert.Contains("You need to select a server from the list", Helpers.Messages)
@@ -65,6 +65,23 @@ Public Class GameTests
             Assert.StartsWith("To continue you must configure the path to the ArmyOps.exe file", Helpers.Messages.Last())
             Assert.Equal(3, form.TabControl1.SelectedIndex)
             Assert.False(File.Exists(GameLog()))
+
+            ' A game file named in other letter case: User.ini is edited, not the game file.
+            Dim system As String = Path.Combine(Helpers.GameFolder, "System")
+            File.Move(Path.Combine(system, "ArmyOps.exe"), Path.Combine(system, "armyops.exe"))
+            Dim game As String = File.ReadAllText(Path.Combine(system, "armyops.exe"))
+            form.GetType().GetField("ArmyOpsexePath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, system & "\armyops.exe")
+            form.ComboBoxUserName.Text = "Bob"
+            Helpers.Click(form, "Button2_Click")
+            Assert.True(Helpers.Pump(Function() File.Exists(GameLog()), 5000))
+            Assert.Contains("sSavedUserName=Bob", IniLines("User.ini"))
+            Assert.Equal(game, File.ReadAllText(Path.Combine(system, "armyops.exe")))
+            ' A game file that is gone is reported, and the Join button works again.
+            File.Delete(Path.Combine(system, "armyops.exe"))
+            Helpers.Messages.Clear()
+            Helpers.Click(form, "Button2_Click")
+            Assert.Single(Helpers.Messages)
+            Assert.True(form.ButtonJoinServer.Enabled)
             Helpers.CloseForm(form)
         End Using
     End Sub
@@ -116,7 +133,7 @@ Public Class GameTests
             duplicate.Selected = True
             Helpers.Answers.Enqueue(DialogResult.Yes)
             Helpers.Click(form, "Button_Delete_Favorites_Click")
-            Assert.Equal({"127.0.0.3<-;->1716<-;->Bridge Crossing Public", "127.0.0.9<-;->7777<-;->Edited"}, File.ReadAllLines(favorites))
+            Assert.Equal({"127.0.0.3<-;->1716<-;->Bridge Crossing Public<-;-> <-;-> ", "127.0.0.9<-;->7777<-;->Edited<-;->pw<-;-> "}, File.ReadAllLines(favorites))
 
             Dim edited = form.ListView_Servers_Favorites.Items(1)
             edited.Selected = True
@@ -162,7 +179,13 @@ Public Class GameTests
             ' The path picked with the dialog, in a game folder that holds another map.
             Directory.CreateDirectory(Path.Combine(Helpers.GameFolder, "Other", "Maps"))
             File.Create(Path.Combine(Helpers.GameFolder, "Other", "Maps", "Hospital.aao")).Dispose()
+            Directory.CreateDirectory(Path.Combine(Helpers.GameFolder, "Other", "System"))
+            File.Create(Path.Combine(Helpers.GameFolder, "Other", "System", "ArmyOps.exe")).Dispose()
             form.OpenFileDialogExePath.FileName = Path.Combine(Helpers.GameFolder, "Other", "System", "ArmyOps.exe")
+            Helpers.Click(form, "Button3_Click_1")
+            ' A cancelled dialog keeps the path in the box.
+            form.OpenFileDialogExePath.FileName = Path.Combine(Helpers.GameFolder, "Gone", "System", "ArmyOps.exe")
+            Helpers.Answers.Enqueue(DialogResult.Cancel)
             Helpers.Click(form, "Button3_Click_1")
             Helpers.Click(form, "Button2_Click_1")
             Assert.Equal("Settings Saved", Helpers.Messages.Last())

@@ -6,7 +6,7 @@ Imports Microsoft.Win32
 
 ''' <summary>
 ''' Runs the browser's forms inside a test: a clean registry key and AppData folder, message
-''' loop pumping, and a watcher that answers the program's message boxes, keeping their texts, and cancels its file dialogs.
+''' loop pumping, and a watcher that answers the program's message boxes, keeping their texts, and its file dialogs.
 ''' </summary>
 Public Class Helpers
 
@@ -59,8 +59,10 @@ Public Class Helpers
                 Messages.Add(CType(open, aa285browser.Update_msgbox).Label1.Text)
                 open.Close()
             ElseIf open.GetType().Name = "DialogForm" AndAlso open.Visible Then
-                ' A file dialog is cancelled; the test has set its FileName beforehand.
-                open.DialogResult = DialogResult.Cancel
+                ' A file dialog's Open button is clicked, or Cancel when that is the next answer; the
+                ' test has set its FileName beforehand.
+                Dim button As String = If(If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK) = DialogResult.Cancel, "Cancel", "Open")
+                open.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
             End If
         Next
     End Sub

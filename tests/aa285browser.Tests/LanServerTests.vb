@@ -22,6 +22,14 @@ Public Class LanServerTests
         Helpers.ResetState()
         Using form As New aa285browser.Form1()
             Helpers.ShowForm(form)
+            Dim system As String = Path.Combine(Helpers.GameFolder, "System")
+            ' With no map listed nothing is written.
+            form.ComboBoxMaps.Items.Clear()
+            Helpers.Click(form, "ButtonLaunch_Server_Click")
+            Assert.Equal("Choose a Map", Helpers.Messages.Last())
+            Assert.False(File.Exists(Path.Combine(system, "server.ini")))
+            Helpers.Click(form, "ButtonUpdateMapList_Click")
+
             form.TextBoxServerName.Text = "My LAN"
             form.ComboBoxMaps.SelectedItem = "Bridge.aao"
             form.ComboBoxRoundPerMatch.SelectedItem = "5"
@@ -35,7 +43,6 @@ Public Class LanServerTests
             ' launch runs up to that call.
             Assert.IsType(Of ComponentModel.Win32Exception)(Assert.Throws(Of TargetInvocationException)(
                 Sub() Helpers.Click(form, "ButtonLaunch_Server_Click")).InnerException)
-            Dim system As String = Path.Combine(Helpers.GameFolder, "System")
             Assert.Equal({"[Engine.AccessControl]", "GamePassword=pw", "PlayerAdmin=boss,pass", "",
                           "[Engine.GameReplicationInfo]", "ServerName=My LAN", "",
                           "[AGP_Gameplay.AGP_GameMultiPlayer]", "bMPCheatsEnabled=True", "",
@@ -56,6 +63,15 @@ Public Class LanServerTests
             Assert.Equal("Server Status Log", form.TextBoxLogGameServer.Text)
             Assert.True(form.ButtonLaunch_Server.Enabled)
             Assert.True(form.GroupBoxCreateServer.Enabled)
+
+            ' A game file named in other letter case is left as it is: the files go beside it.
+            File.Move(Path.Combine(system, "ArmyOps.exe"), Path.Combine(system, "armyops.exe"))
+            Dim game As String = File.ReadAllText(Path.Combine(system, "armyops.exe"))
+            form.GetType().GetField("ArmyOpsexePath", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, system & "\armyops.exe")
+            File.Delete(Path.Combine(system, "RunServerM.bat"))
+            Assert.Throws(Of TargetInvocationException)(Sub() Helpers.Click(form, "ButtonLaunch_Server_Click"))
+            Assert.Equal(game, File.ReadAllText(Path.Combine(system, "armyops.exe")))
+            Assert.True(File.Exists(Path.Combine(system, "RunServerM.bat")))
 
             form.GetType().GetField("ArmyOpsexePath", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, "")
             Helpers.Click(form, "ButtonLaunch_Server_Click")

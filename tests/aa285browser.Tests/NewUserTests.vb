@@ -22,4 +22,25 @@ Public Class NewUserTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CreateUserRefusesAMistypedPasswordAndAnExistingPlayer()
+        Helpers.ResetState()
+        Dim file As String = Path.Combine(Helpers.GameFolder, "Bob.uao")
+        Using form As New aa285browser.NewUser()
+            form.Show()
+            form.TextBoxPlayerName.Text = "Bob"
+            form.TextBoxPassword.Text = "secret"
+            form.TextBoxConfirmPassword.Text = "secrte"
+            form.ButtonCreateUser.PerformClick()
+            Assert.Equal({"passwords do not match"}, Helpers.Messages)
+            Assert.False(IO.File.Exists(file))
+            IO.File.WriteAllText(file, "kept")
+            form.TextBoxConfirmPassword.Text = "secret"
+            form.ButtonCreateUser.PerformClick()
+            Assert.Equal("user already exists", Helpers.Messages.Last())
+            Assert.Equal("kept", IO.File.ReadAllText(file))
+            Assert.False(form.IsDisposed)
+        End Using
+    End Sub
+
 End Class

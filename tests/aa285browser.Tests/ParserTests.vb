@@ -22,6 +22,15 @@ Public Class ParserTests
     End Sub
 
     <Fact>
+    Public Sub RsaRoundTripsWithATwelveBitModulus()
+        ' p = 61, q = 53: N = 3233 (12 bits), e = 17, d = 2753, so each block holds one character.
+        Dim rsa As New aa285browser.RSA
+        Dim coded As String = rsa.RSAencode("Hi!", 17, 3233)
+        Assert.Equal(3, coded.Split(","c).Length)
+        Assert.Equal("Hi!", rsa.RSADecode(coded, 2753, 3233))
+    End Sub
+
+    <Fact>
     Public Sub RemoteSettingsSegmentIsReadByKey()
         Using form As New aa285browser.Form1()
             Helpers.CallPrivate(form, "get_remote_vars_for_aabrow_behavior_from_html",

@@ -10,7 +10,10 @@ Public Class ServerListTests
     Public Sub StartListsEveryServerAndRefreshQueriesThemAgain()
         Helpers.ResetState()
         Using service = StandIns.Start(), form As New aa285browser.Form1()
+            ' An anti-cheat value other than 0 or 1 is shown as it comes.
+            service.Servers(1)(10) = "2"
             Assert.True(Helpers.ShowWithList(form))
+            Assert.Equal("2", Row(form, "Bridge Crossing Night").SubItems(9).Text)
             Assert.Contains("Practice Range", form.ListViewServers.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text))
             Assert.Equal("Servers: 4", form.LabelNumservers.Text)
             Assert.Equal("Players: 4", form.LabelNumPlayers.Text)
@@ -70,6 +73,24 @@ Public Class ServerListTests
             Assert.Equal(" [Map Identifier] [map_id_tool]", form.LabelStatusAux.Text)
             Assert.False(form.LinkLabelCommChannel_1.Visible)
             Assert.Equal("discord.example/mp", form.LinkLabelCommChannel_2.Text)
+
+            ' A click that leaves no row selected clears the password box.
+            form.TextBoxGamePassword.Text = "pw"
+            For Each item As ListViewItem In form.ListViewServers.Items
+                item.Selected = False
+            Next
+            Helpers.CallPrivate(form, "ListViewServers_Click", form.ListViewServers, EventArgs.Empty)
+            Assert.Equal("", form.TextBoxGamePassword.Text)
+
+            ' After a server that does not answer, the next query times its own reply alone.
+            service.Dispose()
+            Helpers.SelectServer(form, "Bridge Crossing Public")
+            Assert.Empty(form.ListViewPlayers.Items)
+            Using again = StandIns.Start()
+                Helpers.SelectServer(form, "Bridge Crossing Public")
+                Assert.Equal({"Alpha", "Bravo"}, form.ListViewPlayers.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                Assert.True(CInt(Row(form, "Bridge Crossing Public").SubItems(6).Text) < 1000)
+            End Using
             Helpers.CloseForm(form)
         End Using
     End Sub
