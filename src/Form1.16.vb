@@ -200,7 +200,6 @@ Partial Public Class Form1
             userform.output_IDp = ""
             glo_aux = userform.output_resultado
             userform.output_resultado = ""
-            userform.Dispose()
             Timer4.Start()
         End If
         userform.Dispose()
