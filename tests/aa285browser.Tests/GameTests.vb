@@ -60,7 +60,7 @@ Public Class GameTests
             form.ComboBoxUserName.Text = ""
             Helpers.Click(form, "Button2_Click")
             Assert.Contains("Username is empty", Helpers.Messages)
-            form.GetType().GetField("ArmyOpsexePath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, "")
+            Helpers.SetField(form, "ArmyOpsexePath", "")
             Helpers.Click(form, "Button2_Click")
             Assert.StartsWith("To continue you must configure the path to the ArmyOps.exe file", Helpers.Messages.Last())
             Assert.Equal(3, form.TabControl1.SelectedIndex)
@@ -70,7 +70,7 @@ Public Class GameTests
             Dim system As String = Path.Combine(Helpers.GameFolder, "System")
             File.Move(Path.Combine(system, "ArmyOps.exe"), Path.Combine(system, "armyops.exe"))
             Dim game As String = File.ReadAllText(Path.Combine(system, "armyops.exe"))
-            form.GetType().GetField("ArmyOpsexePath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, system & "\armyops.exe")
+            Helpers.SetField(form, "ArmyOpsexePath", system & "\armyops.exe")
             form.ComboBoxUserName.Text = "Bob"
             Helpers.Click(form, "Button2_Click")
             Assert.True(Helpers.Pump(Function() File.Exists(GameLog()), 5000))

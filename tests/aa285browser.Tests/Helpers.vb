@@ -54,18 +54,23 @@ Public Class Helpers
         For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
             If open.GetType() Is boxType AndAlso open.Visible Then
                 Messages.Add(CStr(boxType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(open)))
-                open.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+                open.DialogResult = NextAnswer()
             ElseIf TypeOf open Is aa285browser.Update_msgbox AndAlso open.Visible AndAlso open.Modal Then
                 Messages.Add(CType(open, aa285browser.Update_msgbox).Label1.Text)
                 open.Close()
             ElseIf open.GetType().Name = "DialogForm" AndAlso open.Visible Then
                 ' A file dialog's Open button is clicked, or Cancel when that is the next answer; the
                 ' test has set its FileName beforehand.
-                Dim button As String = If(If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK) = DialogResult.Cancel, "Cancel", "Open")
+                Dim button As String = If(NextAnswer() = DialogResult.Cancel, "Cancel", "Open")
                 open.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
             End If
         Next
     End Sub
+
+    ''' <summary>The next queued answer, or OK when none is queued.</summary>
+    Private Shared Function NextAnswer() As DialogResult
+        Return If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+    End Function
 
     ''' <summary>Pumps the message loop until the condition holds or the time is up.</summary>
     Public Shared Function Pump(ByVal condition As Func(Of Boolean), Optional ByVal milliseconds As Integer = 5000) As Boolean
@@ -117,6 +122,10 @@ Public Class Helpers
     Public Shared Function Field(ByVal target As Object, ByVal name As String) As Object
         Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
     End Function
+
+    Public Shared Sub SetField(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(target, value)
+    End Sub
 
     Public Shared Sub Click(ByVal target As Object, ByVal handler As String)
         CallPrivate(target, handler, target, EventArgs.Empty)

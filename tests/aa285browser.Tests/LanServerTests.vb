@@ -67,13 +67,13 @@ Public Class LanServerTests
             ' A game file named in other letter case is left as it is: the files go beside it.
             File.Move(Path.Combine(system, "ArmyOps.exe"), Path.Combine(system, "armyops.exe"))
             Dim game As String = File.ReadAllText(Path.Combine(system, "armyops.exe"))
-            form.GetType().GetField("ArmyOpsexePath", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, system & "\armyops.exe")
+            Helpers.SetField(form, "ArmyOpsexePath", system & "\armyops.exe")
             File.Delete(Path.Combine(system, "RunServerM.bat"))
             Assert.Throws(Of TargetInvocationException)(Sub() Helpers.Click(form, "ButtonLaunch_Server_Click"))
             Assert.Equal(game, File.ReadAllText(Path.Combine(system, "armyops.exe")))
             Assert.True(File.Exists(Path.Combine(system, "RunServerM.bat")))
 
-            form.GetType().GetField("ArmyOpsexePath", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, "")
+            Helpers.SetField(form, "ArmyOpsexePath", "")
             Helpers.Click(form, "ButtonLaunch_Server_Click")
             Assert.StartsWith("To continue you must configure the path to the ArmyOps.exe file", Helpers.Messages.Last())
             Assert.Equal(3, form.TabControl1.SelectedIndex)
