@@ -183,7 +183,7 @@ Partial Public Class Form1
     Private Sub ButtonAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAccount.Click
 
         Dim userform As New user_form
-        Dim url As s3sed = New s3sed("lru_val_582")
+        Dim url As Simple3Des = New Simple3Des("lru_val_582")
         url_to_browser_login = url.DecryptData(lru1)
         userform.url_to_upsta = url_to_browser_login
 
@@ -208,7 +208,7 @@ Partial Public Class Form1
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
         Timer4.Stop()
 
-        Dim Data_pc As s3sed = New s3sed("ObAN_LLaVe_aa582")
+        Dim Data_pc As Simple3Des = New Simple3Des("ObAN_LLaVe_aa582")
         Dim myrsa As New RSA
         Dim getData As String = Data_pc.DecryptData(glo_aux)
         glo_aux = ""
@@ -280,9 +280,9 @@ Partial Public Class Form1
             If rejesnombre = "" Or rejescode = "" Then
                 Exit Sub
             End If
-            Dim myusers As s3sed = New s3sed("Usuario_LLaVe_aa582")
+            Dim myusers As Simple3Des = New Simple3Des("Usuario_LLaVe_aa582")
             Dim myuserData As String = myusers.DecryptData(rejescode)
-            Dim url As s3sed = New s3sed("lru_val_582")
+            Dim url As Simple3Des = New Simple3Des("lru_val_582")
             url_to_browser_login = url.DecryptData(lru1)
             Dim resultado As String = PHP(url_to_browser_login, "POST", "PlayerName=" & dotask2(rejesnombre) & "&Pass=" & dotask2(myuserData))
             If InStr(resultado, "mdc:") Then
@@ -305,7 +305,7 @@ Partial Public Class Form1
 
                     Case outpoutmd5
                         If PlayerPass = rejesnombre Then
-                            Dim Data_pc As s3sed = New s3sed("ObAN_LLaVe_aa582")
+                            Dim Data_pc As Simple3Des = New Simple3Des("ObAN_LLaVe_aa582")
 
                             glo_usu_contrasena = rejescode
                             glo_jugadorid = PlayerID
@@ -401,9 +401,9 @@ Partial Public Class Form1
         End If
         ' Disabled only past the early exits, as Timer5 alone enables it again.
         LinkLabelUpdateStats.Enabled = False
-        Dim myusers As s3sed = New s3sed("Usuario_LLaVe_aa582")
+        Dim myusers As Simple3Des = New Simple3Des("Usuario_LLaVe_aa582")
         Dim myuserData As String = myusers.DecryptData(rejescode)
-        Dim url As s3sed = New s3sed("lru_val_582")
+        Dim url As Simple3Des = New Simple3Des("lru_val_582")
         resultado = PHP(url.DecryptData(lru2), "POST", "PlayerName=" & dotask2(rejesnombre) & "&Pass=" & dotask2(myuserData))
         If InStr(resultado, "mdc:") Then
             Dim getData As String = resultado
@@ -422,7 +422,7 @@ Partial Public Class Form1
 
                 Case outpoutmd5
                     If PlayerData = rejesnombre Then
-                        Dim Data_pc As s3sed = New s3sed("ObAN_LLaVe_aa582")
+                        Dim Data_pc As Simple3Des = New Simple3Des("ObAN_LLaVe_aa582")
 
                         Dim myrsa As New RSA
 
@@ -496,7 +496,7 @@ Partial Public Class Form1
 
     Private Sub LinkLabelMoreDetailsPlayer_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelMoreDetailsPlayer.LinkClicked
         Dim lru_71 As String
-        Dim url As s3sed = New s3sed("lru_val_582")
+        Dim url As Simple3Des = New Simple3Des("lru_val_582")
         lru_71 = url.DecryptData(lru3) & glo_jugadorid
         System.Diagnostics.Process.Start(lru_71)
     End Sub

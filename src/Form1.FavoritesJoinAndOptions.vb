@@ -174,7 +174,7 @@ Partial Public Class Form1
                         ' AdminPassword option.
                         Userrr = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\aao285brow", "UserPass", Nothing)
 
-                        Dim cy As New s3sed("ENCRYPTION_KEY_PLACEHOLDER")
+                        Dim cy As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
 
                         If TextBoxGamePassword2.Text = "" Then
 
@@ -214,7 +214,7 @@ Partial Public Class Form1
 
                         Userrr = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\aao285brow", "UserPass", Nothing)
 
-                        Dim cy As New s3sed("ENCRYPTION_KEY_PLACEHOLDER")
+                        Dim cy As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
 
                         If TextBoxGamePassword2.Text = "" Then
 

@@ -149,7 +149,7 @@ Partial Public Class Form1
                               Dim pass_admin As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\aao285brow", "UserPass", Nothing)
 
                               '-- descifra la contraseña
-                              Dim AA5var As New s3sed("ENCRYPTION_KEY_PLACEHOLDER")
+                              Dim AA5var As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
                               
                               If TextBoxGamePassword.Text = "" Then
                               Process.Start(ArmyOpsexePath, Selected_Server_IP & ":" & Selected_ServerGame_Port.ToString & "?UserName=" & ComboBoxUserName.Text & "?AdminPassword=" & AA5var.DecryptData(pass_admin) & " -nohomedir")
@@ -176,7 +176,7 @@ Partial Public Class Form1
                                 Dim pass_admin As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\aao285brow", "UserPass", Nothing)
 
                                 '-- descifra la contraseña
-                                Dim AA5var As New s3sed("ENCRYPTION_KEY_PLACEHOLDER")
+                                Dim AA5var As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
                                 
                                 If TextBoxGamePassword.Text = "" Then
                                 Process.Start(ArmyOpsexePath, Selected_Server_IP & ":" & Selected_ServerGame_Port.ToString & "?UserName=" & ComboBoxUserName.Text & "?AdminPassword=" & AA5var.DecryptData(pass_admin) & "?PApassword=" & TextBoxPlayerAdminPassword.Text & " -nohomedir")

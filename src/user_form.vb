@@ -46,7 +46,7 @@ Public Class user_form
 
             If Not (RegistryValueUPN = "") And Not (RegistryValueUP = "") Then
                 TextBoxPlayerName.Text = RegistryValueUPN
-                Dim mds As New s3sed("USER_ENCRYPTION_KEY")
+                Dim mds As New Simple3Des("USER_ENCRYPTION_KEY")
                 TextBoxPassword.Text = mds.DecryptData(RegistryValueUP)
             End If
 
@@ -171,8 +171,8 @@ Public Class user_form
                 Case MD5Server2
 
                     If PlayerNames = TextBoxPlayerName.Text Then
-                        Dim EncryptCrap As New s3sed("RESULT_ENCRYPTION_KEY")
-                        Dim EncryptLoginData As New s3sed("USER_ENCRYPTION_KEY")
+                        Dim EncryptCrap As New Simple3Des("RESULT_ENCRYPTION_KEY")
+                        Dim EncryptLoginData As New Simple3Des("USER_ENCRYPTION_KEY")
                         output_resultado = EncryptCrap.EncryptData(PlayerNames & ";" & IsAdmin & ";" & PlayerID)
                         output_IDp = MD5Server
                         PlayerNames = ""

@@ -1,6 +1,6 @@
 Imports System.Security.Cryptography
 
-Public NotInheritable Class s3sed
+Public NotInheritable Class Simple3Des
 
     ' Triple Des Service Provider
     Private TripleDes As TripleDESCryptoServiceProvider
