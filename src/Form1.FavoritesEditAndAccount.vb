@@ -183,8 +183,8 @@ Partial Public Class Form1
     Private Sub ButtonAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAccount.Click
 
         Dim userform As New user_form
-        Dim url As Simple3Des = New Simple3Des("lru_val_582")
-        url_to_browser_login = url.DecryptData(lru1)
+        Dim url_cipher As Simple3Des = New Simple3Des("lru_val_582")
+        url_to_browser_login = url_cipher.DecryptData(encrypted_login_url)
         userform.url_to_upsta = url_to_browser_login
 
         userform.ShowDialog()
@@ -282,8 +282,8 @@ Partial Public Class Form1
             End If
             Dim myusers As Simple3Des = New Simple3Des("Usuario_LLaVe_aa582")
             Dim myuserData As String = myusers.DecryptData(rejescode)
-            Dim url As Simple3Des = New Simple3Des("lru_val_582")
-            url_to_browser_login = url.DecryptData(lru1)
+            Dim url_cipher As Simple3Des = New Simple3Des("lru_val_582")
+            url_to_browser_login = url_cipher.DecryptData(encrypted_login_url)
             Dim resultado As String = PHP(url_to_browser_login, "POST", "PlayerName=" & dotask2(rejesnombre) & "&Pass=" & dotask2(myuserData))
             If InStr(resultado, "mdc:") Then
                 Dim getData As String = resultado
@@ -403,8 +403,8 @@ Partial Public Class Form1
         LinkLabelUpdateStats.Enabled = False
         Dim myusers As Simple3Des = New Simple3Des("Usuario_LLaVe_aa582")
         Dim myuserData As String = myusers.DecryptData(rejescode)
-        Dim url As Simple3Des = New Simple3Des("lru_val_582")
-        resultado = PHP(url.DecryptData(lru2), "POST", "PlayerName=" & dotask2(rejesnombre) & "&Pass=" & dotask2(myuserData))
+        Dim url_cipher As Simple3Des = New Simple3Des("lru_val_582")
+        resultado = PHP(url_cipher.DecryptData(encrypted_update_stats_url), "POST", "PlayerName=" & dotask2(rejesnombre) & "&Pass=" & dotask2(myuserData))
         If InStr(resultado, "mdc:") Then
             Dim getData As String = resultado
             Dim getDataSplited As String()
@@ -495,10 +495,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub LinkLabelMoreDetailsPlayer_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelMoreDetailsPlayer.LinkClicked
-        Dim lru_71 As String
-        Dim url As Simple3Des = New Simple3Des("lru_val_582")
-        lru_71 = url.DecryptData(lru3) & glo_jugadorid
-        System.Diagnostics.Process.Start(lru_71)
+        Dim url_cipher As Simple3Des = New Simple3Des("lru_val_582")
+        System.Diagnostics.Process.Start(url_cipher.DecryptData(encrypted_player_details_url) & glo_jugadorid)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBorraNombreUsuario.Click
@@ -543,9 +541,7 @@ Partial Public Class Form1
 
     Private Sub LinkLabelCommChannel_1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelCommChannel_1.LinkClicked
         If enlace_comm_channel1 <> "" And enlace_comm_channel1 <> "none" AndAlso IsWebLink(enlace_comm_channel1) Then
-            Dim lru_71 As String
-            lru_71 = enlace_comm_channel1
-            System.Diagnostics.Process.Start(lru_71)
+            System.Diagnostics.Process.Start(enlace_comm_channel1)
         Else
             LinkLabelCommChannel_1.Visible = False
         End If
@@ -553,9 +549,7 @@ Partial Public Class Form1
 
     Private Sub LinkLabelCommChannel_2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelCommChannel_2.LinkClicked
         If enlace_comm_channel2 <> "" And enlace_comm_channel2 <> "none" AndAlso IsWebLink(enlace_comm_channel2) Then
-            Dim lru_71 As String
-            lru_71 = enlace_comm_channel2
-            System.Diagnostics.Process.Start(lru_71)
+            System.Diagnostics.Process.Start(enlace_comm_channel2)
         Else
             LinkLabelCommChannel_2.Visible = False
         End If
@@ -563,9 +557,7 @@ Partial Public Class Form1
 
     Private Sub LinkLabelServerWebSite_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelServerWebSite.LinkClicked
         If enlace_web_site <> "" And enlace_web_site <> "none" AndAlso IsWebLink(enlace_web_site) Then
-            Dim lru_71 As String
-            lru_71 = enlace_web_site
-            System.Diagnostics.Process.Start(lru_71)
+            System.Diagnostics.Process.Start(enlace_web_site)
         Else
             LinkLabelServerWebSite.Visible = False
         End If

@@ -364,9 +364,9 @@ Partial Public Class Form1
 
 
         ShowInTaskbar = True
-        lru1 = "c/jPgNCndr+KSJ/kkS0VNAFi0dYy3E10E5migogSX0MCOgm06fo/xp5HDuk3gZYOlkuZyyWWjhlEVo1FfqnAu84DtVe1s8CeuWZqYoPZYhUZN+81WB5ss7dnDfM859Qh4kK/EDoqwwmsZNwYDyVBGQ=="
-        lru2 = "c/jPgNCndr+KSJ/kkS0VNAFi0dYy3E10E5migogSX0MCOgm06fo/xp5HDuk3gZYOlkuZyyWWjhlEVo1FfqnAu84DtVe1s8CeuWZqYoPZYhUZN+81WB5ss26dI6BKuMQNYaAVsA4mAD04Fj07w3Yt+D583KMgZgo1SBOwzx4SNqc="
-        lru3 = "c/jPgNCndr+KSJ/kkS0VNAFi0dYy3E10E5migogSX0MCOgm06fo/xp5HDuk3gZYOlkuZyyWWjhlEVo1FfqnAu84DtVe1s8Ce39r7fRBXmLgEhaV1Ie3YXGpme3uUKZFHSjrVPlnD1HsrSqfUwzBnNgALKzldGFQh"
+        encrypted_login_url = "c/jPgNCndr+KSJ/kkS0VNAFi0dYy3E10E5migogSX0MCOgm06fo/xp5HDuk3gZYOlkuZyyWWjhlEVo1FfqnAu84DtVe1s8CeuWZqYoPZYhUZN+81WB5ss7dnDfM859Qh4kK/EDoqwwmsZNwYDyVBGQ=="
+        encrypted_update_stats_url = "c/jPgNCndr+KSJ/kkS0VNAFi0dYy3E10E5migogSX0MCOgm06fo/xp5HDuk3gZYOlkuZyyWWjhlEVo1FfqnAu84DtVe1s8CeuWZqYoPZYhUZN+81WB5ss26dI6BKuMQNYaAVsA4mAD04Fj07w3Yt+D583KMgZgo1SBOwzx4SNqc="
+        encrypted_player_details_url = "c/jPgNCndr+KSJ/kkS0VNAFi0dYy3E10E5migogSX0MCOgm06fo/xp5HDuk3gZYOlkuZyyWWjhlEVo1FfqnAu84DtVe1s8Ce39r7fRBXmLgEhaV1Ie3YXGpme3uUKZFHSjrVPlnD1HsrSqfUwzBnNgALKzldGFQh"
 
         ' This is copied before any theme runs, so it takes the designer link colour; DarkTheme
         ' later replaces it with green.

@@ -145,9 +145,9 @@ Partial Public Class Form1
     Dim Ping_ As Long
     Dim Language As String 'Code for Language , at this time values coule be EN,DE,ES,KO,HO
     Dim Is_resizing As Boolean  'used in ListviewServers_Resize_event,. determinates if listviewservers is resizing, sub should do only once , variable , sub should do only once
-    Dim lru1 As String
-    Dim lru2 As String
-    Dim lru3 As String
+    Dim encrypted_login_url As String
+    Dim encrypted_update_stats_url As String
+    Dim encrypted_player_details_url As String
 
     Public Vars_to_cal_ping As UDP_SendTime_and_Id
 
