@@ -252,9 +252,9 @@ Partial Public Class Form1
         End If
         Dim honos As HonorProg = calHonor_and_Prog2(igtotalscore)
         D_LabelHonor(Data_pc.DecryptData("") & honos.Honor)
-        _iTrust = honos.Honor
-        Me.sotad = myrsa.RSAencodeUrl(Data_pc.DecryptData("") & honos.Honor & Data_pc.DecryptData("") & PlayerName & Data_pc.DecryptData("") & PlayerPass, 5, 9561749)
-        mus = myrsa.checksum(sotad)
+        player_honor = honos.Honor
+        Me.encoded_player_data = myrsa.RSAencodeUrl(Data_pc.DecryptData("") & honos.Honor & Data_pc.DecryptData("") & PlayerName & Data_pc.DecryptData("") & PlayerPass, 5, 9561749)
+        encoded_player_data_checksum = myrsa.checksum(encoded_player_data)
 
         updateRankPictureBox2(honos.Honor, igtotalscore)
         UpdateProgressBarRankProgres2(honos.Honor, honos.PointsNextLevel)
@@ -346,9 +346,9 @@ Partial Public Class Form1
                             End If
                             Dim honos As HonorProg = calHonor_and_Prog2(igtotalscore)
                             D_LabelHonor(Data_pc.DecryptData("") & honos.Honor)
-                            _iTrust = honos.Honor
-                            Me.sotad = myrsa.RSAencodeUrl(Data_pc.DecryptData("") & honos.Honor & Data_pc.DecryptData("") & rejesnombre & Data_pc.DecryptData("") & temp_getData, 5, 9561749)
-                            mus = myrsa.checksum(sotad)
+                            player_honor = honos.Honor
+                            Me.encoded_player_data = myrsa.RSAencodeUrl(Data_pc.DecryptData("") & honos.Honor & Data_pc.DecryptData("") & rejesnombre & Data_pc.DecryptData("") & temp_getData, 5, 9561749)
+                            encoded_player_data_checksum = myrsa.checksum(encoded_player_data)
                             updateRankPictureBox2(honos.Honor, igtotalscore)
                             UpdateProgressBarRankProgres2(honos.Honor, honos.PointsNextLevel)
                             UpdateRankPoints2(honos.Honor, igtotalscore)
@@ -505,9 +505,9 @@ Partial Public Class Form1
             varinput = MsgBox(ComboBoxUserName.Text & " account is active." & vbCrLf & vbCrLf & "You want to logout of this account?", MsgBoxStyle.YesNo)
             If varinput = vbYes Then
                 TrackPlayerStats = False
-                _iTrust = 15
-                mus = ""
-                sotad = ""
+                player_honor = 15
+                encoded_player_data_checksum = ""
+                encoded_player_data = ""
                 Panel1.Visible = False
                 Panel2.Visible = False
                 Panel3.Visible = False

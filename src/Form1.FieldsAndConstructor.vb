@@ -30,9 +30,9 @@ Partial Public Class Form1
     Dim notify_new_version As String = "0"
     Dim url_to_browser_login As String = ""
     Dim IExplorer_version As Integer = 0 'Version system IE: 7, 8, 9, 10,11 etc.
-    Dim _iTrust As Integer = 15 'To check IE's compatibility mode trustworthiness. Default: 15
-    Dim sotad As String = "" 'Check file.paks digital sign
-    Dim mus As String = "" 'My user stamp
+    Dim player_honor As Integer = 15 'Honor of the player signed in to the stats site. Default: 15, the lowest honor
+    Dim encoded_player_data As String = "" 'That player's honor and sign-in data, RSA-encoded
+    Dim encoded_player_data_checksum As String = "" 'Checksum of encoded_player_data
     Dim glo_aux As String = "" 'Global var
     Dim TrackPlayerStats As Boolean = False 'Global var
     Dim glo_usu_contrasena As String = "" 'Global var
