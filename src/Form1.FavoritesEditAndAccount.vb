@@ -284,12 +284,11 @@ Partial Public Class Form1
             Dim myuserData As String = myusers.DecryptData(rejescode)
             Dim url_cipher As Simple3Des = New Simple3Des("lru_val_582")
             url_to_browser_login = url_cipher.DecryptData(encrypted_login_url)
-            Dim resultado As String = PHP(url_to_browser_login, "POST", "PlayerName=" & dotask2(rejesnombre) & "&Pass=" & dotask2(myuserData))
+            Dim resultado As String = PHP(url_to_browser_login, "POST", "PlayerName=" & EncodeLoginValue(rejesnombre) & "&Pass=" & EncodeLoginValue(myuserData))
             If InStr(resultado, "mdc:") Then
-                Dim getData As String = resultado
                 Dim getDataSplited As String()
                 Dim aux3data As String
-                getDataSplited = getData.Split(";")
+                getDataSplited = resultado.Split(";")
                 aux3data = Replace(getDataSplited(0), "mdc:", "")
                 Dim PlayerName As String
                 PlayerName = getDataSplited(1)
@@ -404,12 +403,11 @@ Partial Public Class Form1
         Dim myusers As Simple3Des = New Simple3Des("Usuario_LLaVe_aa582")
         Dim myuserData As String = myusers.DecryptData(rejescode)
         Dim url_cipher As Simple3Des = New Simple3Des("lru_val_582")
-        resultado = PHP(url_cipher.DecryptData(encrypted_update_stats_url), "POST", "PlayerName=" & dotask2(rejesnombre) & "&Pass=" & dotask2(myuserData))
+        resultado = PHP(url_cipher.DecryptData(encrypted_update_stats_url), "POST", "PlayerName=" & EncodeLoginValue(rejesnombre) & "&Pass=" & EncodeLoginValue(myuserData))
         If InStr(resultado, "mdc:") Then
-            Dim getData As String = resultado
             Dim getDataSplited As String()
             Dim aux3data As String
-            getDataSplited = getData.Split(";")
+            getDataSplited = resultado.Split(";")
             aux3data = Replace(getDataSplited(0), "mdc:", "")
             Dim PlayerName As String
             PlayerName = getDataSplited(1)

@@ -404,7 +404,7 @@ Partial Public Class Form1
     ''' inserting a random digit 0 to 8 at index 2 stays inside the text. For example, ini 500 and
     ''' "A" (65) at i = 1 give 266, and digit 7 makes "500-2676". Empty input returns only ini.
     ''' </summary>
-    Private Function dotask(cadena As String) As String
+    Private Function EncodeLoginValueDashed(cadena As String) As String
         Dim result As String = ""
         ' A new Random is seeded from the clock, so two calls within the same tick produce the
         ' same values.
@@ -437,7 +437,7 @@ Partial Public Class Form1
     ''' (66) at i = 1 give 433, reversed 334, which with 57 and 3 becomes "333574". Outside that
     ''' range the width changes, and a single-digit entero makes the Insert at index 2 throw.
     ''' </summary>
-    Private Function dotask2(cadena As String) As String
+    Private Function EncodeLoginValue(cadena As String) As String
         Dim result As String = ""
         Dim generador As New Random
         Dim ini As Integer = generador.Next(313, 917)

@@ -103,25 +103,25 @@ Public Class user_form
 
     End Function
 
-    Private Function dotask2(ByVal cadena As String) As String
-        Dim shit As String = ""
+    Private Function EncodeLoginValue(ByVal cadena As String) As String
+        Dim result As String = ""
         Dim rnd As New Random
         Dim valor1 As Integer = rnd.Next(313, 917)
-        Dim max, min As Integer
+        Dim num, num2 As Integer
         For i = 1 To Len(cadena)
-            max = rnd.Next(10, 99)
-            min = rnd.Next(0, 9)
-            Dim lol As Integer = valor1 - (i + AscW(Mid(cadena, i, 1)))
-            Dim tostr As String = StrReverse(lol)
-            tostr = tostr.Insert(2, max)
-            tostr = tostr.Insert(0, min)
-            shit = shit + tostr
+            num = rnd.Next(10, 99)
+            num2 = rnd.Next(0, 9)
+            Dim entero As Integer = valor1 - (i + AscW(Mid(cadena, i, 1)))
+            Dim tostr As String = StrReverse(entero)
+            tostr = tostr.Insert(2, num)
+            tostr = tostr.Insert(0, num2)
+            result = result + tostr
         Next
         Dim primer As String
         primer = rnd.Next(1, 9).ToString
         Dim segundo As Integer = rnd.Next(10, 99)
-        shit = primer & segundo.ToString & valor1.ToString & shit
-        Return shit
+        result = primer & segundo.ToString & valor1.ToString & result
+        Return result
     End Function
 
     Private Function GetMD5(ByVal Datos As String) As String
@@ -134,7 +134,7 @@ Public Class user_form
         Return returnValue.ToString
     End Function
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ButtonTrackPlayerScores.Click
+    Private Sub ButtonTrackPlayerScores_Click(sender As Object, e As EventArgs) Handles ButtonTrackPlayerScores.Click
 
         If TextBoxPlayerName.Text = "" Then
             MsgBox("Playername is empty", MsgBoxStyle.Exclamation, "Empty fields")
@@ -146,17 +146,16 @@ Public Class user_form
             Exit Sub
         End If
 
-        Dim input1 As String = dotask2(TextBoxPlayerName.Text)
-        Dim input2 As String = dotask2(TextBoxPassword.Text)
+        Dim input1 As String = EncodeLoginValue(TextBoxPlayerName.Text)
+        Dim input2 As String = EncodeLoginValue(TextBoxPassword.Text)
 
         'HACER LOGIN
 
-        Dim CrapLogin As String = PHP(url_to_upsta, "POST", "PlayerName=" & input1 & "&" & "Pass=" & input2)
+        Dim LoginResponse As String = PHP(url_to_upsta, "POST", "PlayerName=" & input1 & "&" & "Pass=" & input2)
 
-        If InStr(CrapLogin, "mdc:") Then
+        If InStr(LoginResponse, "mdc:") Then
 
-            Dim RecibirCrapZz As String = CrapLogin
-            Dim RecibirArr() As String = RecibirCrapZz.Split(";")
+            Dim RecibirArr() As String = LoginResponse.Split(";")
             Dim AML = Replace(RecibirArr(0), "mdc:", "")
             Dim IsAdmin As String = RecibirArr(1)
             Dim PlayerID As String = RecibirArr(2)
@@ -171,9 +170,9 @@ Public Class user_form
                 Case MD5Server2
 
                     If PlayerNames = TextBoxPlayerName.Text Then
-                        Dim EncryptCrap As New Simple3Des("RESULT_ENCRYPTION_KEY")
+                        Dim EncryptResult As New Simple3Des("RESULT_ENCRYPTION_KEY")
                         Dim EncryptLoginData As New Simple3Des("USER_ENCRYPTION_KEY")
-                        output_resultado = EncryptCrap.EncryptData(PlayerNames & ";" & IsAdmin & ";" & PlayerID)
+                        output_resultado = EncryptResult.EncryptData(PlayerNames & ";" & IsAdmin & ";" & PlayerID)
                         output_IDp = MD5Server
                         PlayerNames = ""
                         IsAdmin = ""
@@ -192,19 +191,19 @@ Public Class user_form
 
         End If
 
-        If CrapLogin = "user_error" Then
+        If LoginResponse = "user_error" Then
 
             MsgBox("Wrong Playername or password", MsgBoxStyle.Critical, "Error")
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\aao285brow", "RemembermeUser", "False")
         End If
 
-        If CrapLogin = "uscod_error" Then
+        If LoginResponse = "uscod_error" Then
 
             MsgBox("database fails, try again", MsgBoxStyle.Critical, "Error")
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\aao285brow", "RemembermeUser", "False")
         End If
 
-        If CrapLogin = "disabled_user" Then
+        If LoginResponse = "disabled_user" Then
 
             MsgBox("your account is disabled" & vbCrLf & vbCrLf & "check your email to activate your account", MsgBoxStyle.Critical, "Error")
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\aao285brow", "RemembermeUser", "False")
