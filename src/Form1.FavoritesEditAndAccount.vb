@@ -497,7 +497,7 @@ Partial Public Class Form1
         System.Diagnostics.Process.Start(url_cipher.DecryptData(encrypted_player_details_url) & glo_jugadorid)
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBorraNombreUsuario.Click
+    Private Sub ButtonBorraNombreUsuario_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBorraNombreUsuario.Click
         Dim varinput As New MsgBoxResult
         If ComboBoxUserName.Enabled = False Then
             varinput = MsgBox(ComboBoxUserName.Text & " account is active." & vbCrLf & vbCrLf & "You want to logout of this account?", MsgBoxStyle.YesNo)

@@ -457,7 +457,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub LinkLabelCalsanexSite_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelVanokeSite.LinkClicked
+    Private Sub LinkLabelVanokeSite_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelVanokeSite.LinkClicked
 
         System.Diagnostics.Process.Start("https://battle-community.example/")
 
@@ -507,7 +507,7 @@ Partial Public Class Form1
 
 
 
-    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles ButtonEvents.Click
+    Private Sub ButtonEvents_Click(sender As System.Object, e As System.EventArgs) Handles ButtonEvents.Click
 
         GeckoWebBrowser1.Navigate("http://community-hub.example/SB_events.php")
 

@@ -48,7 +48,7 @@ Partial Public Class Form1
     Dim Username_list As New List(Of String)
     Dim List_Server_Info As New List(Of Server_Info)
     Dim Cola_Server_info As New Queue(Of Server_Info)
-    Dim p As Process = New Process()
+    Dim server_process As Process = New Process() 'the LAN server started with its output shown in the log box
 
     ''' <summary>
     ''' InitializeComponent must run first, because the form's controls do not exist before it.

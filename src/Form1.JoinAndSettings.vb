@@ -5,7 +5,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
  
  
- Private Sub Button2_Click(sender As Object, e As EventArgs) Handles ButtonJoinServer.Click
+ Private Sub ButtonJoinServer_Click(sender As Object, e As EventArgs) Handles ButtonJoinServer.Click
  ' Disabled to block repeated clicks while joining. Every exit path must enable it again.
  ButtonJoinServer.Enabled = False
  

@@ -178,25 +178,25 @@ Partial Public Class Form1
 
     Private Sub RunAAOserver()
 
-        p.StartInfo.FileName = Replace(ArmyOpsexePath, "ArmyOps.exe", "RunServerM.bat", Compare:=CompareMethod.Text)
+        server_process.StartInfo.FileName = Replace(ArmyOpsexePath, "ArmyOps.exe", "RunServerM.bat", Compare:=CompareMethod.Text)
         ' For example, C:\Game\System\ArmyOps.exe becomes C:\Game\System. That is the folder
         ' holding server.ini and RunServerM.bat.
-        p.StartInfo.WorkingDirectory = Replace(ArmyOpsexePath, "\ArmyOps.exe", "", Compare:=CompareMethod.Text)
+        server_process.StartInfo.WorkingDirectory = Replace(ArmyOpsexePath, "\ArmyOps.exe", "", Compare:=CompareMethod.Text)
         ' Redirecting standard output requires UseShellExecute to be False. The console is hidden,
         ' and its output goes to the log box instead.
-        p.StartInfo.UseShellExecute = False
-        p.StartInfo.RedirectStandardOutput = True
-        p.StartInfo.CreateNoWindow = True
-        AddHandler p.OutputDataReceived, AddressOf HelloMum
-        p.Start()
+        server_process.StartInfo.UseShellExecute = False
+        server_process.StartInfo.RedirectStandardOutput = True
+        server_process.StartInfo.CreateNoWindow = True
+        AddHandler server_process.OutputDataReceived, AddressOf ServerProcess_OutputDataReceived
+        server_process.Start()
         ' Reading starts only after Start. Each line then raises OutputDataReceived on a worker
         ' thread, so UpdateTextBox has to marshal it to the UI thread.
-        p.BeginOutputReadLine()
+        server_process.BeginOutputReadLine()
     End Sub
 
     Private Sub RunAAOserver_In_CMD()
-        ' This local shadows the field p, so the stop handler cannot cancel or kill this process
-        ' through p. Only the kill-by-name loop reaches a server started this way.
+        ' This process is a local, not the field server_process, so the stop handler cannot cancel
+        ' or kill it through that field. Only the kill-by-name loop reaches a server started this way.
         Dim p As New Process
 
         p.StartInfo.FileName = Replace(ArmyOpsexePath, "ArmyOps.exe", "RunServerM.bat", Compare:=CompareMethod.Text)
@@ -212,7 +212,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Delegate Sub UpdateTextBoxDelegate(ByVal Tex As String)
 
-    Public Sub HelloMum(ByVal sender As Object, ByVal e As DataReceivedEventArgs)
+    Public Sub ServerProcess_OutputDataReceived(ByVal sender As Object, ByVal e As DataReceivedEventArgs)
 
         ' e.Data is Nothing once the output stream closes. Concatenating Nothing yields an empty
         ' string, so a blank line is appended.
@@ -319,23 +319,22 @@ Partial Public Class Form1
         Try
             ' CancelOutputRead throws if asynchronous reading was never started, for example after
             ' a console launch. Kill throws if the process already exited. Both are ignored.
-            p.CancelOutputRead()
-            RemoveHandler p.OutputDataReceived, AddressOf HelloMum
+            server_process.CancelOutputRead()
+            RemoveHandler server_process.OutputDataReceived, AddressOf ServerProcess_OutputDataReceived
         Catch ex As Exception
 
         End Try
 
         Try
 
-            p.Kill()
+            server_process.Kill()
         Catch ex As Exception
 
         End Try
 
 
         Try
-            ' This kills every process named Server, including one started in a console. This loop
-            ' variable also shadows the field p.
+            ' This kills every process named Server, including one started in a console.
             For Each p As Process In Process.GetProcessesByName("Server")
                 p.Kill()
             Next

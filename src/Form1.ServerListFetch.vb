@@ -629,7 +629,7 @@ Partial Public Class Form1
 
         Try
 
-            Me.p.CancelOutputRead()
+            Me.server_process.CancelOutputRead()
 
         Catch ex As Exception
 
@@ -637,7 +637,7 @@ Partial Public Class Form1
 
         Try
 
-            Me.p.Kill()
+            Me.server_process.Kill()
 
         Catch ex As Exception
 

@@ -19,7 +19,7 @@ Public Class GameTests
             Helpers.SelectServer(form, "Bridge Crossing Night")
             form.ComboBoxUserName.Text = "Bob"
             form.TextBoxGamePassword.Text = "secret"
-            Helpers.Click(form, "Button2_Click")
+            Helpers.Click(form, "ButtonJoinServer_Click")
             Assert.True(Helpers.Pump(Function() File.Exists(GameLog()), 5000))
             Assert.Equal({"127.0.0.3:1717?UserName=Bob?Password=secret -nohomedir"}, File.ReadAllLines(GameLog()))
             Dim user = IniLines("User.ini")
@@ -36,7 +36,7 @@ Public Class GameTests
 
             form.TextBoxPlayerAdminPassword.Text = "admin"
             form.TextBoxGamePassword.Text = ""
-            Helpers.Click(form, "Button2_Click")
+            Helpers.Click(form, "ButtonJoinServer_Click")
             Assert.True(Helpers.Pump(Function() File.ReadAllLines(GameLog()).Length = 2, 5000))
             Assert.Equal("127.0.0.3:1717?UserName=Bob?PApassword=admin -nohomedir", File.ReadAllLines(GameLog())(1))
             Assert.Equal({"Bob"}, File.ReadAllLines(Path.Combine(Helpers.GameFolder, "users.uaa")))
@@ -54,14 +54,14 @@ Public Class GameTests
             form.ComboBoxUserName.Text = "Bo b"
             Assert.Equal("Bob", form.ComboBoxUserName.Text)
             Assert.Contains("blank spaces are not allowed!!!", Helpers.Messages)
-            Helpers.Click(form, "Button2_Click")
+            Helpers.Click(form, "ButtonJoinServer_Click")
             Assert.Contains("You need to select a server from the list", Helpers.Messages)
             form.ListViewServers.Items.Add("127.0.0.3:7778:1716").Selected = True
             form.ComboBoxUserName.Text = ""
-            Helpers.Click(form, "Button2_Click")
+            Helpers.Click(form, "ButtonJoinServer_Click")
             Assert.Contains("Username is empty", Helpers.Messages)
             Helpers.SetField(form, "ArmyOpsexePath", "")
-            Helpers.Click(form, "Button2_Click")
+            Helpers.Click(form, "ButtonJoinServer_Click")
             Assert.StartsWith("To continue you must configure the path to the ArmyOps.exe file", Helpers.Messages.Last())
             Assert.Equal(3, form.TabControl1.SelectedIndex)
             Assert.False(File.Exists(GameLog()))
@@ -72,14 +72,14 @@ Public Class GameTests
             Dim game As String = File.ReadAllText(Path.Combine(system, "armyops.exe"))
             Helpers.SetField(form, "ArmyOpsexePath", system & "\armyops.exe")
             form.ComboBoxUserName.Text = "Bob"
-            Helpers.Click(form, "Button2_Click")
+            Helpers.Click(form, "ButtonJoinServer_Click")
             Assert.True(Helpers.Pump(Function() File.Exists(GameLog()), 5000))
             Assert.Contains("sSavedUserName=Bob", IniLines("User.ini"))
             Assert.Equal(game, File.ReadAllText(Path.Combine(system, "armyops.exe")))
             ' A game file that is gone is reported, and the Join button works again.
             File.Delete(Path.Combine(system, "armyops.exe"))
             Helpers.Messages.Clear()
-            Helpers.Click(form, "Button2_Click")
+            Helpers.Click(form, "ButtonJoinServer_Click")
             Assert.Single(Helpers.Messages)
             Assert.True(form.ButtonJoinServer.Enabled)
             Helpers.CloseForm(form)

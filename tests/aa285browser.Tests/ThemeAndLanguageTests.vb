@@ -62,7 +62,7 @@ Public Class ThemeAndLanguageTests
             Assert.Equal("ESP", form.ComboBoxChooseLanguage.Text)
             Assert.Equal("Explorador", form.TabPage2.Text)
             Helpers.Messages.Clear()
-            Helpers.Click(form, "Button2_Click")
+            Helpers.Click(form, "ButtonJoinServer_Click")
             Assert.Equal({"Necesitas seleccionar un servidor de la lista"}, Helpers.Messages)
             Helpers.CloseForm(form)
         End Using
