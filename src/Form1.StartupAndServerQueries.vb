@@ -553,43 +553,43 @@ Partial Public Class Form1
 
 
                 Dim hostname As String = str_arr(2)
-                Dim groupid As String = str_arr(4)
-                Dim gamename As String = str_arr(6)
-                Dim infogame As String = str_arr(8)
+                Dim gamename As String = str_arr(4)
+                Dim gamever As String = str_arr(6)
+                Dim hostport As String = str_arr(8)
                 Dim mapname As String = str_arr(10)
-                Dim timeleft As String = str_arr(12)
-                Dim mapsiz As String = str_arr(14)
-                Dim mapfull As String = str_arr(16)
-                Dim STDA As String = str_arr(18)
-                Dim passwrd As String = str_arr(20)
-                Dim gametimelimit As String = str_arr(22)
-                Dim metaprt As String = str_arr(24)
-                Dim flagcap As String = str_arr(26)
-                Dim currentteam As String = str_arr(28)
-                Dim g_mode As String = str_arr(30)
-                Dim g_state As String = str_arr(32)
-                Dim mapfullname As String = str_arr(34)
-                Dim friend_fire As String = str_arr(36)
-                Dim highs As String = str_arr(38)
-                Dim mods As String = str_arr(40)
-                Dim vsas As String = str_arr(42)
-                Dim vote As String = str_arr(44)
-                Dim vc As String = str_arr(46)
-                Dim vspl As String = str_arr(48)
-                Dim origin_b As String = str_arr(50)
-                Dim silverback As String = str_arr(52)
-                Dim rantom = str_arr(54)
-                Dim dedicated = str_arr(56)
-                Dim c3 = str_arr(58)
-                Dim gametype = str_arr(60)
+                Dim gametype As String = str_arr(12)
+                Dim numplayers As String = str_arr(14)
+                Dim numteams As String = str_arr(16)
+                Dim maxplayers As String = str_arr(18)
+                Dim gamemode As String = str_arr(20)
+                Dim password As String = str_arr(22)
+                Dim tour As String = str_arr(24)
+                Dim official As String = str_arr(26)
+                Dim leased As String = str_arr(28)
+                Dim nato As String = str_arr(30)
+                Dim miles As String = str_arr(32)
+                Dim cheats As String = str_arr(34)
+                Dim minhonor As String = str_arr(36)
+                Dim maxhonor As String = str_arr(38)
+                Dim groups As String = str_arr(40)
+                Dim current_round As String = str_arr(42)
+                Dim mission_time As String = str_arr(44)
+                Dim sv_punkbuster As String = str_arr(46)
+                Dim tournament As String = str_arr(48)
+                Dim explore_the_army As String = str_arr(50)
+                Dim thirdparty As String = str_arr(52)
+                Dim custom = str_arr(54)
+                Dim AdminName = str_arr(56)
+                Dim AdminEMail = str_arr(58)
+                Dim requires_authorization = str_arr(60)
                 Dim coop = str_arr(62)
-                Dim tool = str_arr(64)
-                Dim mitool = str_arr(66)
-                Dim nlchar = str_arr(68)
-                Dim graphics = str_arr(70)
-                Dim nacion = str_arr(72)
-                Dim sv_nation = str_arr(74)
-                Dim jugscore = str_arr(76)
+                Dim average_honor = str_arr(64)
+                Dim current_round_int = str_arr(66)
+                Dim rounds_per_match = str_arr(68)
+                Dim locale = str_arr(70)
+                Dim operating_system = str_arr(72)
+                Dim average_player_ping = str_arr(74)
+                Dim mission_time_remaining = str_arr(76)
 
 
                 ' The send records are copied fresh for every reply and cleared again after
@@ -612,11 +612,11 @@ Partial Public Class Form1
                     End If
                 Next
 
-                ' The c3 value is read as "infogame=a,b,c,d". Parts 0, 1 and 3 become map MD5, map
-                ' file name and Tool, and part 2 is skipped. Fewer than four comma parts throws
-                ' and drops the whole reply.
-                If InStr(c3, "infogame=") <> 0 Then
-                    Dim str_arr_aux() As String = c3.Split("=")
+                ' The AdminEMail value is read as "infogame=a,b,c,d". Parts 0, 1 and 3 become map
+                ' MD5, map file name and Tool, and part 2 is skipped. Fewer than four comma parts
+                ' throws and drops the whole reply.
+                If InStr(AdminEMail, "infogame=") <> 0 Then
+                    Dim str_arr_aux() As String = AdminEMail.Split("=")
                     If InStr(str_arr_aux(0), "infogame") <> 0 Then
                         Dim str_arr_aux2() As String = str_arr_aux(1).Split(",")
                         ServerInfo.map_md5 = str_arr_aux2(0)
@@ -625,24 +625,21 @@ Partial Public Class Form1
                     End If
                 End If
                 list_ID_ping_and_time_send.Clear()
-                ' ServerInfo is filled by field position, not by key name. Password takes field
-                ' 22, numplayers field 14, maxplayers field 18, Cheats field 34 and punkbuster
-                ' field 46, whatever the local variable names say.
-                ServerInfo.Password = gametimelimit
+                ServerInfo.Password = password
                 ServerInfo.coop = coop
 
                 ServerInfo.hostnme = hostname
                 ServerInfo.mapname = mapname
 
-                ServerInfo.numplayers = mapsiz
-                ServerInfo.maxplayers = STDA
+                ServerInfo.numplayers = numplayers
+                ServerInfo.maxplayers = maxplayers
                 ServerInfo.PingC = PingClient
 
-                ' The address, the reply's source port and field 8 are joined with colons into one
-                ' key.
-                ServerInfo.IP_Port = endPointRecive.Address.ToString() & ":" & endPointRecive.Port & ":" & infogame
-                ServerInfo.Cheats = mapfullname
-                ServerInfo.punkbuster = vc
+                ' The address, the reply's source port and the game's host port are joined with
+                ' colons into one key.
+                ServerInfo.IP_Port = endPointRecive.Address.ToString() & ":" & endPointRecive.Port & ":" & hostport
+                ServerInfo.Cheats = cheats
+                ServerInfo.punkbuster = sv_punkbuster
 
                 Cola_Server_info.Enqueue(ServerInfo)
                 ' These three fields are set only when c3 carries infogame. Clearing them stops a
