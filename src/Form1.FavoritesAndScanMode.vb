@@ -26,7 +26,7 @@ Partial Public Class Form1
         Try
             Process.Start("https://help.example/serverbrowser/HelpENG.html")
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -34,7 +34,7 @@ Partial Public Class Form1
         Try
             Process.Start("https://help.example/serverbrowser/HelpESP.html")
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -42,7 +42,7 @@ Partial Public Class Form1
         Try
             Process.Start("https://help.example/serverbrowser/HelpENG.html")
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -50,7 +50,7 @@ Partial Public Class Form1
         Try
             Process.Start("https://help.example/serverbrowser/HelpENG.html")
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -59,7 +59,7 @@ Partial Public Class Form1
         Try
             Process.Start("https://help.example/serverbrowser/HelpKOR.html")
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -181,9 +181,8 @@ Partial Public Class Form1
             Dim Add_server As Integer
             Add_server = MessageBox.Show("You want to add this server to favorites?" & vbCrLf & vbCrLf & Me.Selected_server_Name, "Add server to favorites", MessageBoxButtons.YesNo)
 
-            ' 6 is the numeric value of DialogResult.Yes. Any other answer leaves the favourites
-            ' unchanged.
-            If Add_server = 6 Then
+            ' Any answer but Yes leaves the favourites unchanged.
+            If Add_server = DialogResult.Yes Then
 
                 ' Only a saved entry with the same IP counts as already present.
                 Dim Search_item_in_list As ListViewItem = ListView_Servers_Favorites.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = Me.Selected_Server_IP)
@@ -246,7 +245,7 @@ Partial Public Class Form1
 
                     ' The two blank subitems keep the row at five columns, as Load_Favorite_List, the
                     ' other handlers and the save loop read it.
-                    If Add_server = 6 Then
+                    If Add_server = DialogResult.Yes Then
                         Dim lvitm As New ListViewItem
                         lvitm = ListView_Servers_Favorites.Items.Add(Me.Selected_Server_IP)
                         lvitm.SubItems.Add(Me.Selected_ServerGame_Port)
@@ -383,7 +382,7 @@ Partial Public Class Form1
                 ' SubItems(2) is the server name column.
                 Remove_server = MessageBox.Show("Are you sure to remove the server?" & vbCrLf & vbCrLf & Me.ListView_Servers_Favorites.SelectedItems(0).SubItems(2).Text, "Remove server", MessageBoxButtons.YesNo)
 
-                If Remove_server = 6 Then
+                If Remove_server = DialogResult.Yes Then
                     ' With exactly one item selected, SelectedIndices(0) is that item. It is
                     ' removed before saving, so the rewritten file leaves it out.
                     ListView_Servers_Favorites.Items.RemoveAt(ListView_Servers_Favorites.SelectedIndices(0))

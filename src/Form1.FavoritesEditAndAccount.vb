@@ -151,8 +151,7 @@ Partial Public Class Form1
             Dim httpRequestt As System.Net.WebRequest = System.Net.WebRequest.Create(url)     ' create a new request
 
             httpRequestt.Method = method                                                          ''POST OR GET DIFINID ON DATA
-            Dim strPost As String = data
-            Dim byteArray() As Byte = System.Text.Encoding.UTF8.GetBytes(strPost)             'encoding
+            Dim byteArray() As Byte = System.Text.Encoding.UTF8.GetBytes(data)             'encoding
             httpRequestt.ContentType = "application/x-www-form-urlencoded"                   'sets the header
             httpRequestt.ContentLength = byteArray.Length                       'Sets the size of the content
             Dim newStream As IO.Stream = httpRequestt.GetRequestStream()        'stream to sends the request and recives the response
@@ -312,9 +311,6 @@ Partial Public Class Form1
 
                             Dim myrsa As New RSA
 
-                            Dim temp_nombre As String = rejesnombre
-                            Dim temp_getData As String = PlayerName
-
                             Dim totalscore As String
                             Dim totalgoal As String
                             Dim toleader As String
@@ -330,8 +326,8 @@ Partial Public Class Form1
                             tkia = getDataSplited3(4)
                             troe = getDataSplited3(5)
 
-                            LabelPlayerName.Text = temp_nombre
-                            ComboBoxUserName.Text = temp_nombre
+                            LabelPlayerName.Text = rejesnombre
+                            ComboBoxUserName.Text = rejesnombre
                             ComboBoxUserName.Enabled = False
                             D_LabelTotalScore(Data_pc.DecryptData("") & totalscore)
                             D_LabelTotalGoal(Data_pc.DecryptData("") & totalgoal)
@@ -346,7 +342,7 @@ Partial Public Class Form1
                             Dim honos As HonorProg = calHonor_and_Prog2(igtotalscore)
                             D_LabelHonor(Data_pc.DecryptData("") & honos.Honor)
                             player_honor = honos.Honor
-                            Me.encoded_player_data = myrsa.RSAencodeUrl(Data_pc.DecryptData("") & honos.Honor & Data_pc.DecryptData("") & rejesnombre & Data_pc.DecryptData("") & temp_getData, 5, 9561749)
+                            Me.encoded_player_data = myrsa.RSAencodeUrl(Data_pc.DecryptData("") & honos.Honor & Data_pc.DecryptData("") & rejesnombre & Data_pc.DecryptData("") & PlayerName, 5, 9561749)
                             encoded_player_data_checksum = myrsa.checksum(encoded_player_data)
                             updateRankPictureBox2(honos.Honor, igtotalscore)
                             UpdateProgressBarRankProgres2(honos.Honor, honos.PointsNextLevel)
@@ -424,9 +420,6 @@ Partial Public Class Form1
 
                         Dim myrsa As New RSA
 
-                        Dim temp_nombre As String = rejesnombre
-                        Dim temp_getData As String = PlayerName
-
                         Dim totalscore As String
                         Dim totalgoal As String
                         Dim toleader As String
@@ -434,7 +427,7 @@ Partial Public Class Form1
                         Dim tkia As String
                         Dim troe As String
                         Dim getDataSplited3 As String()
-                        getDataSplited3 = temp_getData.Split(",")
+                        getDataSplited3 = PlayerName.Split(",")
                         totalscore = getDataSplited3(0)
                         totalgoal = getDataSplited3(1)
                         toleader = getDataSplited3(2)
@@ -442,7 +435,7 @@ Partial Public Class Form1
                         tkia = getDataSplited3(4)
                         troe = getDataSplited3(5)
 
-                        LabelPlayerName.Text = temp_nombre
+                        LabelPlayerName.Text = rejesnombre
                         D_LabelTotalScore(Data_pc.DecryptData("lHDZtgug4ylV/eZJBYzMfotvaj4P2mllDLtAGE2UErU=") & totalscore)
                         D_LabelTotalGoal(Data_pc.DecryptData("") & totalgoal)
                         D_LabelTotalLeader(Data_pc.DecryptData("") & toleader)

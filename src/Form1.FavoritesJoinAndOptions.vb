@@ -593,7 +593,7 @@ Partial Public Class Form1
         Try
             System.Diagnostics.Process.Start("https://browser-home.example/")
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub

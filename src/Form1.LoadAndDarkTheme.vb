@@ -52,7 +52,7 @@ Partial Public Class Form1
         End Try
 
         '/////////////////////////Para que el server browser sea compatible con win XP ( no anda si descargas framework net 4.6 en winXP)
-        System.Net.ServicePointManager.SecurityProtocol = CType(3072, System.Net.SecurityProtocolType)
+        System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
 
 
         Dim allowadjres As String = ""

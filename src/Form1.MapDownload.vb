@@ -211,9 +211,8 @@ Partial Public Class Form1
         Catch ex As Exception
         End Try
 
-        Dim data As String = url
         Dim OutputResponse As String = ""
-        Dim myWebRequest1 As WebRequest = WebRequest.Create(data)
+        Dim myWebRequest1 As WebRequest = WebRequest.Create(url)
         ' The timeout is in milliseconds, so 10 seconds.
         myWebRequest1.Timeout = 10000
         ' A page that times out, answers with an error or cannot be reached is reported, and
@@ -411,15 +410,14 @@ Partial Public Class Form1
         Dim generador As New Random
         Dim ini As Integer = generador.Next(313, 917)
         Dim num As Integer
-        Dim R As String = cadena
         Dim numero As Integer
         Dim i As Integer
-        numero = Len(R)
+        numero = Len(cadena)
 
         For i = 1 To numero
 
             num = generador.Next(0, 9)
-            result &= "-" & CStr(i + ini - (300 - AscW(Mid(R, i, 1)))).Insert(2, num.ToString())
+            result &= "-" & CStr(i + ini - (300 - AscW(Mid(cadena, i, 1)))).Insert(2, num.ToString())
 
         Next
 
@@ -443,19 +441,18 @@ Partial Public Class Form1
         Dim ini As Integer = generador.Next(313, 917)
         Dim num As Integer
         Dim num2 As Integer
-        Dim R As String = cadena
         Dim numero As Integer
         Dim i As Integer
         Dim entero As Integer
         Dim aux As String
-        numero = Len(R)
+        numero = Len(cadena)
 
         For i = 1 To numero
 
             num = generador.Next(10, 99)
             num2 = generador.Next(0, 9)
 
-            entero = ini - (i + AscW(Mid(R, i, 1)))
+            entero = ini - (i + AscW(Mid(cadena, i, 1)))
 
             aux = StrReverse(entero)
             aux = aux.Insert(2, num)

@@ -650,14 +650,12 @@ Partial Public Class Form1
                 If Me.LaunchServerButtonHit = True Then
 
                     Dim GSprocess As Process
-                    Dim pr2kill As Process
 
                     ' Ends every process named "Server", not only one this form started. This
                     ' happens only after the launch button was hit and the server was not run in a
                     ' command window.
                     For Each GSprocess In Process.GetProcessesByName("Server")
-                        pr2kill = GSprocess
-                        pr2kill.Kill()
+                        GSprocess.Kill()
                     Next
 
 

@@ -364,9 +364,9 @@ Partial Public Class Form1
                         ' The ID goes out as four ASCII digits in sendbytes 3 to 6, for example 7
                         ' becomes "0007". From 10000 up the string has five digits and only the
                         ' first four are copied.
-                        UDP_Bytes_send = Format(ID_Ping_code, "0000").ToString
+                        UDP_Bytes_send = Format(ID_Ping_code, "0000")
 
-                        Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send.ToString())
+                        Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send)
 
                         sendbytes(3) = Bytes_ID_ping(0)
                         sendbytes(4) = Bytes_ID_ping(1)
@@ -382,9 +382,9 @@ Partial Public Class Form1
                 Next
                 For j = 0 To list1.Count - 1
                     ID_Ping_code = ID_Ping_code + 1
-                    UDP_Bytes_send = Format(ID_Ping_code, "0000").ToString
+                    UDP_Bytes_send = Format(ID_Ping_code, "0000")
 
-                    Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send.ToString())
+                    Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send)
 
                     sendbytes(3) = Bytes_ID_ping(0)
                     sendbytes(4) = Bytes_ID_ping(1)
@@ -408,9 +408,9 @@ Partial Public Class Form1
                 For i = 0 To 15
 
                     ID_Ping_code = ID_Ping_code + 1
-                    UDP_Bytes_send = Format(ID_Ping_code, "0000").ToString
+                    UDP_Bytes_send = Format(ID_Ping_code, "0000")
 
-                    Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send.ToString())
+                    Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send)
 
                     sendbytes(3) = Bytes_ID_ping(0)
                     sendbytes(4) = Bytes_ID_ping(1)
@@ -461,9 +461,9 @@ Partial Public Class Form1
                 For j = 0 To result2.Count - 1
 
                     ID_Ping_code = ID_Ping_code + 1
-                    UDP_Bytes_send = Format(ID_Ping_code, "0000").ToString
+                    UDP_Bytes_send = Format(ID_Ping_code, "0000")
 
-                    Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send.ToString())
+                    Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send)
 
                     sendbytes(3) = Bytes_ID_ping(0)
                     sendbytes(4) = Bytes_ID_ping(1)
@@ -482,9 +482,9 @@ Partial Public Class Form1
 
                     For j = 0 To 20
                         ID_Ping_code = ID_Ping_code + 1
-                        UDP_Bytes_send = Format(ID_Ping_code, "0000").ToString
+                        UDP_Bytes_send = Format(ID_Ping_code, "0000")
 
-                        Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send.ToString())
+                        Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send)
 
                         sendbytes(3) = Bytes_ID_ping(0)
                         sendbytes(4) = Bytes_ID_ping(1)
@@ -507,9 +507,9 @@ Partial Public Class Form1
                 For i = 0 To 15
 
                     ID_Ping_code = ID_Ping_code + 1
-                    UDP_Bytes_send = Format(ID_Ping_code, "0000").ToString
+                    UDP_Bytes_send = Format(ID_Ping_code, "0000")
 
-                    Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send.ToString())
+                    Dim Bytes_ID_ping() As Byte = System.Text.Encoding.ASCII.GetBytes(UDP_Bytes_send)
 
                     sendbytes(3) = Bytes_ID_ping(0)
                     sendbytes(4) = Bytes_ID_ping(1)

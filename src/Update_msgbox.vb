@@ -75,22 +75,22 @@ Public Class Update_msgbox
         strFileName_wget = String.Format("{0}\aao_wget.exe", Environment.CurrentDirectory)
 
         If Not File.Exists(strFileName_wget) Then
-            If Language = "ENG" Then MsgBox("Action cannot be completed. aao_wget.exe is missing", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
-            If Language = "ESP" Then MsgBox("La acción no se puede completar. aao_wget.exe no existe", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
-            If Language = "DUT" Then MsgBox("Action cannot be completed. aao_wget.exe is missing", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
-            If Language = "DEU" Then MsgBox("Action cannot be completed. aao_wget.exe is missing", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
-            If Language = "KOR" Then MsgBox("Action cannot be completed. aao_wget.exe is missing", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
-            If Language = "FRA" Then MsgBox("L’opération ne peut être complétée. aao_wget.exe est manquant", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
+            If Language = "ENG" Then MsgBox("Action cannot be completed. aao_wget.exe is missing", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+            If Language = "ESP" Then MsgBox("La acción no se puede completar. aao_wget.exe no existe", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+            If Language = "DUT" Then MsgBox("Action cannot be completed. aao_wget.exe is missing", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+            If Language = "DEU" Then MsgBox("Action cannot be completed. aao_wget.exe is missing", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+            If Language = "KOR" Then MsgBox("Action cannot be completed. aao_wget.exe is missing", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+            If Language = "FRA" Then MsgBox("L’opération ne peut être complétée. aao_wget.exe est manquant", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
         Else
             strFileName_zip = String.Format("{0}\7za.exe", Environment.CurrentDirectory)
 
             If Not File.Exists(strFileName_zip) Then
-                If Language = "ENG" Then MsgBox("Action cannot be completed. 7za.exe is missing", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
-                If Language = "ESP" Then MsgBox("La acción no se puede completar. 7za.exe no existe", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
-                If Language = "DUT" Then MsgBox("Action cannot be completed. 7za.exe is missing", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
-                If Language = "DEU" Then MsgBox("Action cannot be completed. 7za.exe is missing", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
-                If Language = "KOR" Then MsgBox("Action cannot be completed. 7za.exe is missing", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
-                If Language = "FRA" Then MsgBox("L’opération ne peut être complétée. 7za.exe est manquant", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle))
+                If Language = "ENG" Then MsgBox("Action cannot be completed. 7za.exe is missing", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+                If Language = "ESP" Then MsgBox("La acción no se puede completar. 7za.exe no existe", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+                If Language = "DUT" Then MsgBox("Action cannot be completed. 7za.exe is missing", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+                If Language = "DEU" Then MsgBox("Action cannot be completed. 7za.exe is missing", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+                If Language = "KOR" Then MsgBox("Action cannot be completed. 7za.exe is missing", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+                If Language = "FRA" Then MsgBox("L’opération ne peut être complétée. 7za.exe est manquant", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
             Else
                 If Language = "ENG" Then Process.Start("cmd.exe", "/c echo   *** UPDATING THE SERVER BROWSER FOR AAO 2.8.5 ***" _
                                 + "& echo. " _

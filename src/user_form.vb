@@ -72,8 +72,7 @@ Public Class user_form
             Dim webrequest As System.Net.WebRequest
             webrequest = System.Net.WebRequest.Create(url)
             webrequest.Method = method
-            Dim sData As String = data
-            binary = System.Text.Encoding.UTF8.GetBytes(sData)
+            binary = System.Text.Encoding.UTF8.GetBytes(data)
 
             webrequest.ContentType = "application/x-www-form-urlencoded"
             webrequest.ContentLength = binary.Length
