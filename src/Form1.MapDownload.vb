@@ -6,8 +6,6 @@ Imports System.Text.RegularExpressions
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " Variables "
-
     Private Sub LinkLabelMapDownload_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelMapDownload.LinkClicked
 
         ' Exactly one server must be selected. When the combo text is none of the six codes, no
@@ -656,6 +654,5 @@ Partial Public Class Form1
         End If
 
     End Function
-#End Region
 
 End Class
