@@ -34,17 +34,17 @@ Partial Public Class Form1
 
     Private Sub ButtonSaveEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSaveEdit.Click
         If ListView_Servers_Favorites.SelectedItems.Count > 0 Then
-            Dim empty_significa_que_esta_vacio_A_cero As Boolean = True
+            Dim all_fields_filled As Boolean = True
             If TextBoxIP_addrEdit.Text = "" Then       'first lets check if the textbox are empty then exit
-                empty_significa_que_esta_vacio_A_cero = False       '<---form is not complety field,better forget this update
+                all_fields_filled = False       '<---form is not complety field,better forget this update
             End If
             If TextBoxPortEdit.Text = "" Then
-                empty_significa_que_esta_vacio_A_cero = False
+                all_fields_filled = False
             End If
             If TextBoxServerNameEdit.Text = "" Then
-                empty_significa_que_esta_vacio_A_cero = False
+                all_fields_filled = False
             End If
-            If empty_significa_que_esta_vacio_A_cero = False Then
+            If all_fields_filled = False Then
                 MsgBox("Empty fields. Check the server name, ip address and port.", MsgBoxStyle.Critical) 'throw msm to user
             Else
                 ListView_Servers_Favorites.Items(ListView_Servers_Favorites.FocusedItem.Index).SubItems(0).Text = TextBoxIP_addrEdit.Text    'copy the new data to the ListView_favorites
@@ -197,7 +197,7 @@ Partial Public Class Form1
 
             glo_jugadorid = userform.output_IDp
             userform.output_IDp = ""
-            glo_aux = userform.output_resultado
+            glo_encrypted_login_result = userform.output_resultado
             userform.output_resultado = ""
             Timer4.Start()
         End If
@@ -209,8 +209,8 @@ Partial Public Class Form1
 
         Dim Data_pc As Simple3Des = New Simple3Des("ObAN_LLaVe_aa582")
         Dim myrsa As New RSA
-        Dim getData As String = Data_pc.DecryptData(glo_aux)
-        glo_aux = ""
+        Dim getData As String = Data_pc.DecryptData(glo_encrypted_login_result)
+        glo_encrypted_login_result = ""
 
         Dim getDataSplited As String()
         Dim getDataSplited2 As String()

@@ -168,23 +168,23 @@ Partial Public Class Form1
 
                     Else
 
-                        Dim Userrr As String
+                        Dim pass_admin As String
 
                         ' UserPass comes from the registry and is decrypted into the
                         ' AdminPassword option.
-                        Userrr = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\aao285brow", "UserPass", Nothing)
+                        pass_admin = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\aao285brow", "UserPass", Nothing)
 
-                        Dim cy As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
+                        Dim pass_cipher As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
 
                         If TextBoxGamePassword2.Text = "" Then
 
                             ' Options keep the order UserName, AdminPassword, PApassword,
                             ' Password in every branch.
-                            Process.Start(ArmyOpsexePath, ListView_Servers_Favorites.SelectedItems.Item(0).Text + ":" + ListView_Servers_Favorites.SelectedItems.Item(0).SubItems(1).Text + "?UserName=" + ComboBoxUserName.Text + "?AdminPassword=" + cy.DecryptData(Userrr) + " -nohomedir")
+                            Process.Start(ArmyOpsexePath, ListView_Servers_Favorites.SelectedItems.Item(0).Text + ":" + ListView_Servers_Favorites.SelectedItems.Item(0).SubItems(1).Text + "?UserName=" + ComboBoxUserName.Text + "?AdminPassword=" + pass_cipher.DecryptData(pass_admin) + " -nohomedir")
 
                         Else
 
-                            Process.Start(ArmyOpsexePath, ListView_Servers_Favorites.SelectedItems.Item(0).Text + ":" + ListView_Servers_Favorites.SelectedItems.Item(0).SubItems(1).Text + "?UserName=" + ComboBoxUserName.Text + "?AdminPassword=" + cy.DecryptData(Userrr) + "?Password=" + TextBoxGamePassword2.Text + " -nohomedir")
+                            Process.Start(ArmyOpsexePath, ListView_Servers_Favorites.SelectedItems.Item(0).Text + ":" + ListView_Servers_Favorites.SelectedItems.Item(0).SubItems(1).Text + "?UserName=" + ComboBoxUserName.Text + "?AdminPassword=" + pass_cipher.DecryptData(pass_admin) + "?Password=" + TextBoxGamePassword2.Text + " -nohomedir")
 
                         End If
 
@@ -210,19 +210,19 @@ Partial Public Class Form1
 
                     Else
 
-                        Dim Userrr As String
+                        Dim pass_admin As String
 
-                        Userrr = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\aao285brow", "UserPass", Nothing)
+                        pass_admin = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\aao285brow", "UserPass", Nothing)
 
-                        Dim cy As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
+                        Dim pass_cipher As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
 
                         If TextBoxGamePassword2.Text = "" Then
 
-                            Process.Start(ArmyOpsexePath, ListView_Servers_Favorites.SelectedItems.Item(0).Text + ":" + ListView_Servers_Favorites.SelectedItems.Item(0).SubItems(1).Text + "?UserName=" + ComboBoxUserName.Text + "?AdminPassword=" + cy.DecryptData(Userrr) + "?PApassword=" + TextBoxPlayerAdminPassword2.Text + " -nohomedir")
+                            Process.Start(ArmyOpsexePath, ListView_Servers_Favorites.SelectedItems.Item(0).Text + ":" + ListView_Servers_Favorites.SelectedItems.Item(0).SubItems(1).Text + "?UserName=" + ComboBoxUserName.Text + "?AdminPassword=" + pass_cipher.DecryptData(pass_admin) + "?PApassword=" + TextBoxPlayerAdminPassword2.Text + " -nohomedir")
 
                         Else
 
-                            Process.Start(ArmyOpsexePath, ListView_Servers_Favorites.SelectedItems.Item(0).Text + ":" + ListView_Servers_Favorites.SelectedItems.Item(0).SubItems(1).Text + "?UserName=" + ComboBoxUserName.Text + "?AdminPassword=" + cy.DecryptData(Userrr) + "?PApassword=" + TextBoxPlayerAdminPassword2.Text + "?Password=" + TextBoxGamePassword2.Text + " -nohomedir")
+                            Process.Start(ArmyOpsexePath, ListView_Servers_Favorites.SelectedItems.Item(0).Text + ":" + ListView_Servers_Favorites.SelectedItems.Item(0).SubItems(1).Text + "?UserName=" + ComboBoxUserName.Text + "?AdminPassword=" + pass_cipher.DecryptData(pass_admin) + "?PApassword=" + TextBoxPlayerAdminPassword2.Text + "?Password=" + TextBoxGamePassword2.Text + " -nohomedir")
 
                         End If
 

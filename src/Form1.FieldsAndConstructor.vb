@@ -33,7 +33,7 @@ Partial Public Class Form1
     Dim player_honor As Integer = 15 'Honor of the player signed in to the stats site. Default: 15, the lowest honor
     Dim encoded_player_data As String = "" 'That player's honor and sign-in data, RSA-encoded
     Dim encoded_player_data_checksum As String = "" 'Checksum of encoded_player_data
-    Dim glo_aux As String = "" 'Global var
+    Dim glo_encrypted_login_result As String = "" 'Global var: the sign-in form's encrypted result, read by Timer4
     Dim TrackPlayerStats As Boolean = False 'Global var
     Dim glo_usu_contrasena As String = "" 'Global var
     Dim glo_jugadorid As String = "" 'Global var

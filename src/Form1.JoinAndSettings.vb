@@ -149,12 +149,12 @@ Partial Public Class Form1
                               Dim pass_admin As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\aao285brow", "UserPass", Nothing)
 
                               '-- descifra la contraseña
-                              Dim AA5var As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
+                              Dim pass_cipher As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
                               
                               If TextBoxGamePassword.Text = "" Then
-                              Process.Start(ArmyOpsexePath, Selected_Server_IP & ":" & Selected_ServerGame_Port.ToString & "?UserName=" & ComboBoxUserName.Text & "?AdminPassword=" & AA5var.DecryptData(pass_admin) & " -nohomedir")
+                              Process.Start(ArmyOpsexePath, Selected_Server_IP & ":" & Selected_ServerGame_Port.ToString & "?UserName=" & ComboBoxUserName.Text & "?AdminPassword=" & pass_cipher.DecryptData(pass_admin) & " -nohomedir")
                               Else
-                              Process.Start(ArmyOpsexePath, Selected_Server_IP & ":" & Selected_ServerGame_Port.ToString & "?UserName=" & ComboBoxUserName.Text & "?AdminPassword=" & AA5var.DecryptData(pass_admin) & "?Password=" & TextBoxGamePassword.Text & " -nohomedir")
+                              Process.Start(ArmyOpsexePath, Selected_Server_IP & ":" & Selected_ServerGame_Port.ToString & "?UserName=" & ComboBoxUserName.Text & "?AdminPassword=" & pass_cipher.DecryptData(pass_admin) & "?Password=" & TextBoxGamePassword.Text & " -nohomedir")
                               End If
                               
                           End If
@@ -176,12 +176,12 @@ Partial Public Class Form1
                                 Dim pass_admin As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\aao285brow", "UserPass", Nothing)
 
                                 '-- descifra la contraseña
-                                Dim AA5var As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
+                                Dim pass_cipher As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
                                 
                                 If TextBoxGamePassword.Text = "" Then
-                                Process.Start(ArmyOpsexePath, Selected_Server_IP & ":" & Selected_ServerGame_Port.ToString & "?UserName=" & ComboBoxUserName.Text & "?AdminPassword=" & AA5var.DecryptData(pass_admin) & "?PApassword=" & TextBoxPlayerAdminPassword.Text & " -nohomedir")
+                                Process.Start(ArmyOpsexePath, Selected_Server_IP & ":" & Selected_ServerGame_Port.ToString & "?UserName=" & ComboBoxUserName.Text & "?AdminPassword=" & pass_cipher.DecryptData(pass_admin) & "?PApassword=" & TextBoxPlayerAdminPassword.Text & " -nohomedir")
                                 Else
-                                Process.Start(ArmyOpsexePath, Selected_Server_IP & ":" & Selected_ServerGame_Port.ToString & "?UserName=" & ComboBoxUserName.Text & "?AdminPassword=" & AA5var.DecryptData(pass_admin) & "?PApassword=" & TextBoxPlayerAdminPassword.Text & "?Password=" & TextBoxGamePassword.Text & " -nohomedir")
+                                Process.Start(ArmyOpsexePath, Selected_Server_IP & ":" & Selected_ServerGame_Port.ToString & "?UserName=" & ComboBoxUserName.Text & "?AdminPassword=" & pass_cipher.DecryptData(pass_admin) & "?PApassword=" & TextBoxPlayerAdminPassword.Text & "?Password=" & TextBoxGamePassword.Text & " -nohomedir")
                                 End If
                                 
                             End If
